@@ -1,4 +1,4 @@
-Imports NorleNixHEM.Common
+Imports SmartGenHEM.Common
 Imports System.Net
 Imports System.Xml
 Imports System.Text.RegularExpressions
@@ -62,6 +62,12 @@ Public Class Frm_UpDate
         If Click_OnLineUpdate = False Then
             ReadInitValue()
         End If
+        '升级服务器地址取自设置文件，缺省用上面的地址
+        If UpdateServer <> "" Then
+            httpURL_XML = httpURL_XML.Replace("www.vendor.example", UpdateServer)
+            httpURL_Exe = httpURL_Exe.Replace("www.vendor.example", UpdateServer)
+            httpIP_Ping = UpdateServer.Split(":"c)(0)
+        End If
 
         Linguister()
         CheckForUpdate()
@@ -90,10 +96,11 @@ Public Class Frm_UpDate
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked = True Then
-            NorleNixHEM.Common.StartUpdate = False
+            SmartGenHEM.Common.StartUpdate = False
         Else
-            NorleNixHEM.Common.StartUpdate = True
+            SmartGenHEM.Common.StartUpdate = True
         End If
+        SaveInitValue()
     End Sub
 
     Private Sub CheckForUpdate()
@@ -102,7 +109,7 @@ Public Class Frm_UpDate
         Ver1 = Application.ProductVersion.ToString
 
         If Click_OnLineUpdate = False Then
-            If NorleNixHEM.Common.StartUpdate = False Then
+            If SmartGenHEM.Common.StartUpdate = False Then
                 FrmMain.Show()
                 Me.Close()
                 Return
@@ -112,9 +119,9 @@ Public Class Frm_UpDate
             If Net_Info = ReturnInfo.OK Then
                 ChkType = ChkVersionType(Ver1, NetVersion)
                 If ChkType = 0 Then
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Latest  Version:" & NetVersion
@@ -129,7 +136,7 @@ Public Class Frm_UpDate
             End If
         Else
 
-            If NorleNixHEM.Common.StartUpdate = False Then
+            If SmartGenHEM.Common.StartUpdate = False Then
                 CheckBox1.Checked = True
             Else
                 CheckBox1.Checked = False
@@ -159,9 +166,9 @@ Public Class Frm_UpDate
             Select Case ChkType
                 Case 0
                     Button1.Enabled = True
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Latest  Version:" & NetVersion
@@ -169,9 +176,9 @@ Public Class Frm_UpDate
                 Case 1
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "您的测试软件已经是最新版本!"
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "您的測試軟件已經是最新版本!"
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Your test software is the latest version!"
@@ -179,9 +186,9 @@ Public Class Frm_UpDate
                 Case 2
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         Label1.Text = "您的版本号有误，请通知厂商！"
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         Label1.Text = "您的版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -189,9 +196,9 @@ Public Class Frm_UpDate
                 Case 3
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         Label1.Text = "版本号有误，请通知厂商！"
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         Label1.Text = "版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -234,9 +241,9 @@ Public Class Frm_UpDate
 
                 Try
 
-                    If NorleNixHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = 0 Then '中文
                         LoadTreeview("Chinese")
-                    ElseIf NorleNixHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
                         LoadTreeview("Traditional")
                     Else
                         LoadTreeview("English")

@@ -216,7 +216,7 @@ Public Class Frm_Engine
     Private Sub Linguister()
         ' Any language other than the two Chinese variants falls back to English. These strings
         ' replace the designer text, so the two can differ.
-        If Common.Language = Common._Language.Chinese Then
+        If Common.Language = Common._Language.简体中文 Then
             GroupBox1.Text = "发动机选项"
             CheckBox1.Text = "ECU停机使能"
             Label1.Text = "发动机类型"
@@ -241,7 +241,7 @@ Public Class Frm_Engine
             GroupBox7.Text = "调速设置"
             Label9.Text = "调速接口类型"
             EditConfig_7.CName = "CAN调速步进系数"
-        ElseIf Common.Language = Common._Language.Chinese_TW Then
+        ElseIf Common.Language = Common._Language.繁体中文 Then
             GroupBox1.Text = "發動機選項"
             CheckBox1.Text = "ECU停機使能"
             Label1.Text = "發動機類型"

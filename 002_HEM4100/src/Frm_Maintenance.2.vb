@@ -118,7 +118,7 @@ Partial Public Class Frm_Maintenance
         Dim str As String
         ' On either communication error the local PC clock is used, so the due labels are then
         ' measured from this machine's time.
-        If (NorleNixHEM.Common.ComData_Err Or NorleNixHEM.Common.Com_Err) Then
+        If (SmartGenHEM.Common.ComData_Err Or SmartGenHEM.Common.Com_Err) Then
             controllerClock = Date.Now
             Exit Sub
         End If

@@ -22,7 +22,7 @@ Public Class HEM4100
 
         TV.Nodes.Clear()
         Select Case Language
-            Case Common._Language.SimplifiedChinese
+            Case Common._Language.简体中文
                 TV.Nodes.Add("Config", "模块配置")
 
                 ' Nodes("key") finds a node only after it has been added, so each parent must be
@@ -80,7 +80,7 @@ Public Class HEM4100
                     .Add("TimeAdjust", "日期/时间及累计数据")
                 End With
 
-            Case Common._Language.TraditionalChinese        '繁体中文显示
+            Case Common._Language.繁体中文        '繁体中文显示
                 TV.Nodes.Add("Config", "模塊配置")
 
                 With TV.Nodes("Config").Nodes

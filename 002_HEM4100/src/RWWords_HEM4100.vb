@@ -1,4 +1,4 @@
-Imports NorleNixHEM.Common
+Imports SmartGenHEM.Common
 
 Module RWWords_HEM4100
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports NorleNixHEM.Common
+Imports SmartGenHEM.Common
 
 Module WorkMain_HEM4100
 
@@ -73,13 +73,13 @@ Module WorkMain_HEM4100
 
                 ' Only the first set bit counts, so bit 1 outranks bits 2, 3 and 4 when several
                 ' are set.
-                If BitByteN(BitData(0), 1) = True Then
+                If BitDataN(BitData(0), 1) = True Then
                     AlarmType = _AlarmType.停机
-                ElseIf BitByteN(BitData(0), 2) = True Then
+                ElseIf BitDataN(BitData(0), 2) = True Then
                     AlarmType = _AlarmType.紧急停机
-                ElseIf BitByteN(BitData(0), 3) = True Then
+                ElseIf BitDataN(BitData(0), 3) = True Then
                     AlarmType = _AlarmType.报警
-                ElseIf BitByteN(BitData(0), 4) = True Then
+                ElseIf BitDataN(BitData(0), 4) = True Then
                     AlarmType = _AlarmType.警告
                 Else
                     AlarmType = _AlarmType.无

@@ -1,0 +1,3 @@
+Public Class Frm_Calibrate_VoltCurrent
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_Input
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_Out_Delay_User
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_Sensor_Fuel
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_Start
+    Inherits System.Windows.Forms.Form
+End Class

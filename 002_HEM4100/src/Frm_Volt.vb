@@ -1,0 +1,3 @@
+Public Class Frm_Volt
+    Inherits System.Windows.Forms.Form
+End Class
