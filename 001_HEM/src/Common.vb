@@ -219,6 +219,8 @@ Namespace Global.SmartGenHEM
         ''' </summary>
         Public Shared Function ReadWriteData(ByVal Addr As Byte, ByVal FunNum As Byte, ByVal StartAddr As UShort, ByVal Num As UShort, ByVal DataIndex As Integer) As Boolean
             Dim ok As Boolean = True
+            '读 0 个寄存器无需通讯
+            If FunNum = 3 And Num = 0 Then ComData_Err = False : Return True
             If (FunNum = 3 Or FunNum = 16) AndAlso Num > MaxWords Then
                 '分帧：读的结果按序拼到 InData
                 Dim all(Num - 1) As UShort

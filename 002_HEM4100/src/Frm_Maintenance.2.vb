@@ -2,6 +2,123 @@ Imports System.Math
 Partial Public Class Frm_Maintenance
     Inherits System.Windows.Forms.Form
 
+    Private Sub Frm_Maintenance_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' 先按当前语言填下拉框，ReadValue 的 SelectedIndex 才有项可选。
+        For Each Cbo As ComboBox In New ComboBox() {cboClockType1, cboClockType2, cboClockType3, cboClockType4, cboClockType5}
+            AddComboItem(Cbo, ClockType_C, ClockType_TW, ClockType_E)
+        Next
+        For Each Cbo As ComboBox In New ComboBox() {cboAction1, cboAction1A, cboAction1B, cboAction2, cboAction2A, cboAction2B, cboAction3, cboAction3A, cboAction3B, cboAction4, cboAction4A, cboAction4B, cboAction5, cboAction5A, cboAction5B}
+            AddComboItem(Cbo, MaintainAction_C, MaintainAction_TW, MaintainAction_E)
+        Next
+        Call ReadValue()
+        Call GetContrClock()
+        frmLoad = True
+        ' ReadValue 时控制器时钟还未取得，到期时间按取得的时钟重算一遍。
+        cboClockType1_SelectedIndexChanged(cboClockType1, EventArgs.Empty)
+        cboClockType2_SelectedIndexChanged(cboClockType2, EventArgs.Empty)
+        cboClockType3_SelectedIndexChanged(cboClockType3, EventArgs.Empty)
+        cboClockType4_SelectedIndexChanged(cboClockType4, EventArgs.Empty)
+        cboClockType5_SelectedIndexChanged(cboClockType5, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>重新使能时按 ReadValueFlag 决定方向：从表读到画面，或把画面写回表。</summary>
+    Private Sub Frm_Maintenance_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+        If Me.Enabled = True Then
+            If Define_HEM4100.ReadValueFlag = True Then
+                Call ReadValue()
+            Else
+                Call WriteValue()
+            End If
+        End If
+    End Sub
+
+    Private Sub Frm_Maintenance_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Call WriteValue()
+    End Sub
+
+    ''' <summary>
+    ''' WriteValue 的逆过程：同样每个定时器 20 项一块。超出控件范围的值取最近的边界，
+    ''' 超出选项数的下拉框取最后一项。
+    ''' </summary>
+    Private Sub ReadValue() '读取数值
+        cboClockType1.SelectedIndex = CboIndex(cboClockType1, 7)
+        chkWH1.Checked = BigConfig_Maintenance.ConfigList(0).IndataValue <> 0
+        nudTime1.Value = NudValue(nudTime1, 1)
+        cboAction1.SelectedIndex = CboIndex(cboAction1, 2)
+        nudTime1A.Value = NudValue(nudTime1A, 3)
+        cboAction1A.SelectedIndex = CboIndex(cboAction1A, 4)
+        nudTime1B.Value = NudValue(nudTime1B, 5)
+        cboAction1B.SelectedIndex = CboIndex(cboAction1B, 6)
+        chkReset1.Checked = BigConfig_Maintenance.ConfigList(8).IndataValue <> 0
+
+        cboClockType2.SelectedIndex = CboIndex(cboClockType2, 27)
+        chkWH2.Checked = BigConfig_Maintenance.ConfigList(20).IndataValue <> 0
+        nudTime2.Value = NudValue(nudTime2, 21)
+        cboAction2.SelectedIndex = CboIndex(cboAction2, 22)
+        nudTime2A.Value = NudValue(nudTime2A, 23)
+        cboAction2A.SelectedIndex = CboIndex(cboAction2A, 24)
+        nudTime2B.Value = NudValue(nudTime2B, 25)
+        cboAction2B.SelectedIndex = CboIndex(cboAction2B, 26)
+        chkReset2.Checked = BigConfig_Maintenance.ConfigList(28).IndataValue <> 0
+
+        cboClockType3.SelectedIndex = CboIndex(cboClockType3, 47)
+        chkWH3.Checked = BigConfig_Maintenance.ConfigList(40).IndataValue <> 0
+        nudTime3.Value = NudValue(nudTime3, 41)
+        cboAction3.SelectedIndex = CboIndex(cboAction3, 42)
+        nudTime3A.Value = NudValue(nudTime3A, 43)
+        cboAction3A.SelectedIndex = CboIndex(cboAction3A, 44)
+        nudTime3B.Value = NudValue(nudTime3B, 45)
+        cboAction3B.SelectedIndex = CboIndex(cboAction3B, 46)
+        chkReset3.Checked = BigConfig_Maintenance.ConfigList(48).IndataValue <> 0
+
+        cboClockType4.SelectedIndex = CboIndex(cboClockType4, 67)
+        chkWH4.Checked = BigConfig_Maintenance.ConfigList(60).IndataValue <> 0
+        nudTime4.Value = NudValue(nudTime4, 61)
+        cboAction4.SelectedIndex = CboIndex(cboAction4, 62)
+        nudTime4A.Value = NudValue(nudTime4A, 63)
+        cboAction4A.SelectedIndex = CboIndex(cboAction4A, 64)
+        nudTime4B.Value = NudValue(nudTime4B, 65)
+        cboAction4B.SelectedIndex = CboIndex(cboAction4B, 66)
+        chkReset4.Checked = BigConfig_Maintenance.ConfigList(68).IndataValue <> 0
+
+        cboClockType5.SelectedIndex = CboIndex(cboClockType5, 87)
+        chkWH5.Checked = BigConfig_Maintenance.ConfigList(80).IndataValue <> 0
+        nudTime5.Value = NudValue(nudTime5, 81)
+        cboAction5.SelectedIndex = CboIndex(cboAction5, 82)
+        nudTime5A.Value = NudValue(nudTime5A, 83)
+        cboAction5A.SelectedIndex = CboIndex(cboAction5A, 84)
+        nudTime5B.Value = NudValue(nudTime5B, 85)
+        cboAction5B.SelectedIndex = CboIndex(cboAction5B, 86)
+        chkReset5.Checked = BigConfig_Maintenance.ConfigList(88).IndataValue <> 0
+
+        ReadStrValue(txtBQ1, Config_string.维护1标签)
+        ReadStrValue(txtBQ2, Config_string.维护2标签)
+        ReadStrValue(txtBQ3, Config_string.维护3标签)
+        ReadStrValue(txtBQ4, Config_string.维护4标签)
+        ReadStrValue(txtBQ5, Config_string.维护5标签)
+    End Sub
+
+    ''' <summary>表中第 i 项，限在 Nud 的 Minimum 到 Maximum 之间。</summary>
+    Private Function NudValue(ByVal Nud As NumericUpDown, ByVal i As Integer) As Decimal
+        Return Min(Max(CDec(BigConfig_Maintenance.ConfigList(i).IndataValue), Nud.Minimum), Nud.Maximum)
+    End Function
+
+    ''' <summary>表中第 i 项作为选项序号，不超过最后一项。</summary>
+    Private Function CboIndex(ByVal Cbo As ComboBox, ByVal i As Integer) As Integer
+        Return Min(CInt(BigConfig_Maintenance.ConfigList(i).IndataValue), Cbo.Items.Count - 1)
+    End Function
+
+    ''' <summary>空标签显示灰色提示文字，否则黑色显示标签。</summary>
+    Private Sub ReadStrValue(ByVal UserText As TextBox, ByVal str As String)
+        If Trim(str) = "" Then
+            UserText.Text = Info(info_Text.输入维护标签)
+            UserText.ForeColor = Color.FromArgb(124, 124, 124)
+        Else
+            UserText.Text = str
+            UserText.ForeColor = Color.Black
+        End If
+    End Sub
+
     ''' <summary>
     ''' Each timer owns a block of 20 ConfigList entries starting at 0, 20, 40, 60 and 80. Within a
     ''' block: +0 WH check, +1 main hours, +2 main action, +3 A hours, +4 A action, +5 B hours, +6 B
@@ -110,7 +227,7 @@ Partial Public Class Frm_Maintenance
     End Sub
 
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime1.ValueChanged
         NumDValueChanged(cboClockType1, nudTime1.Value, lblWH_Time1)
     End Sub
 
@@ -156,7 +273,7 @@ Partial Public Class Frm_Maintenance
         End If
     End Sub
 
-    Private Sub txtBQ1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBQ1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBQ1.LostFocus, txtBQ2.LostFocus, txtBQ3.LostFocus, txtBQ4.LostFocus, txtBQ5.LostFocus
         If Not frmLoad Then Exit Sub
 
         ' sender is cast, so one handler serves whichever label box raised the event.
@@ -169,7 +286,7 @@ Partial Public Class Frm_Maintenance
         End If
     End Sub
 
-    Private Sub txtBQ1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtBQ1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtBQ1.MouseClick, txtBQ2.MouseClick, txtBQ3.MouseClick, txtBQ4.MouseClick, txtBQ5.MouseClick
         If Not frmLoad Then Exit Sub
 
         Dim userText As TextBox = sender
@@ -181,8 +298,9 @@ Partial Public Class Frm_Maintenance
         End If
     End Sub
 
-    Private Sub txtBQ1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBQ1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBQ1.TextChanged, txtBQ2.TextChanged, txtBQ3.TextChanged, txtBQ4.TextChanged, txtBQ5.TextChanged
         If Not frmLoad Then Exit Sub
+        Define_HEM4100.WriteZKFlag = True   '标签改动：下次写配置时先写新增的字
 
         Dim userText As TextBox = sender
         ' The placeholder is exempt from ChkTxtMaxByte and its limit of 20, so a long placeholder
@@ -191,66 +309,66 @@ Partial Public Class Frm_Maintenance
             ChkTxtMaxByte(userText, 20)
         End If
     End Sub
-    Private Sub nudTime2A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime2A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime2A.ValueChanged
         ' A and B points are shown as the main hours minus their own hours, so they fall due
         ' before the main point. For example, main 500 and A 50 give a label 450 hours after the
         ' controller clock.
         NumDValueChanged(cboClockType2, nudTime2.Value - nudTime2A.Value, lblWH_Time2A)
     End Sub
 
-    Private Sub nudTime1B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime1B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime1B.ValueChanged
         NumDValueChanged(cboClockType1, nudTime1.Value - nudTime1B.Value, lblWH_Time1B)
     End Sub
 
-    Private Sub nudTime2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime2.ValueChanged
         NumDValueChanged(cboClockType2, nudTime2.Value, lblWH_Time2)
     End Sub
 
-    Private Sub nudTime2B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime2B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime2B.ValueChanged
         NumDValueChanged(cboClockType2, nudTime2.Value - nudTime2B.Value, lblWH_Time2B)
     End Sub
 
-    Private Sub nudTime3B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime3B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime3B.ValueChanged
         NumDValueChanged(cboClockType3, nudTime3.Value - nudTime3B.Value, lblWH_Time3B)
     End Sub
 
-    Private Sub nudTime3A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime3A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime3A.ValueChanged
         NumDValueChanged(cboClockType3, nudTime3.Value - nudTime3A.Value, lblWH_Time3A)
     End Sub
 
-    Private Sub nudTime4A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime4A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime4A.ValueChanged
         NumDValueChanged(cboClockType4, nudTime4.Value - nudTime4A.Value, lblWH_Time4A)
     End Sub
 
-    Private Sub nudTime4B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime4B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime4B.ValueChanged
         NumDValueChanged(cboClockType4, nudTime4.Value - nudTime4B.Value, lblWH_Time4B)
     End Sub
 
-    Private Sub nudTime5B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime5B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime5B.ValueChanged
         NumDValueChanged(cboClockType5, nudTime5.Value - nudTime5B.Value, lblWH_Time5B)
     End Sub
 
-    Private Sub nudTime5A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime5A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime5A.ValueChanged
         NumDValueChanged(cboClockType5, nudTime5.Value - nudTime5A.Value, lblWH_Time5A)
     End Sub
 
-    Private Sub nudTime5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime5.ValueChanged
         NumDValueChanged(cboClockType5, nudTime5.Value, lblWH_Time5)
     End Sub
 
-    Private Sub nudTime4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime4.ValueChanged
         NumDValueChanged(cboClockType4, nudTime4.Value, lblWH_Time4)
     End Sub
 
-    Private Sub nudTime3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime3.ValueChanged
         NumDValueChanged(cboClockType3, nudTime3.Value, lblWH_Time3)
     End Sub
 
-    Private Sub nudTime1A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTime1A_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime1A.ValueChanged
         NumDValueChanged(cboClockType1, nudTime1.Value - nudTime1A.Value, lblWH_Time1A)
     End Sub
 
-    Private Sub cboClockType1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboClockType1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboClockType1.SelectedIndexChanged
         If Not frmLoad Then Exit Sub
 
         ' The clock type decides visibility for all three labels of this timer, so all three are
@@ -260,7 +378,7 @@ Partial Public Class Frm_Maintenance
         NumDValueChanged(cboClockType1, nudTime1.Value - nudTime1B.Value, lblWH_Time1B)
     End Sub
 
-    Private Sub cboClockType2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboClockType2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboClockType2.SelectedIndexChanged
         If Not frmLoad Then Exit Sub
 
         NumDValueChanged(cboClockType2, nudTime2.Value, lblWH_Time2)
@@ -268,7 +386,7 @@ Partial Public Class Frm_Maintenance
         NumDValueChanged(cboClockType2, nudTime2.Value - nudTime2B.Value, lblWH_Time2B)
     End Sub
 
-    Private Sub cboClockType3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboClockType3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboClockType3.SelectedIndexChanged
         If Not frmLoad Then Exit Sub
 
         NumDValueChanged(cboClockType3, nudTime3.Value, lblWH_Time3)
@@ -276,7 +394,7 @@ Partial Public Class Frm_Maintenance
         NumDValueChanged(cboClockType3, nudTime3.Value - nudTime3B.Value, lblWH_Time3B)
     End Sub
 
-    Private Sub cboClockType4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboClockType4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboClockType4.SelectedIndexChanged
         If Not frmLoad Then Exit Sub
 
         NumDValueChanged(cboClockType4, nudTime4.Value, lblWH_Time4)
@@ -284,7 +402,7 @@ Partial Public Class Frm_Maintenance
         NumDValueChanged(cboClockType4, nudTime4.Value - nudTime4B.Value, lblWH_Time4B)
     End Sub
 
-    Private Sub cboClockType5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboClockType5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboClockType5.SelectedIndexChanged
         If Not frmLoad Then Exit Sub
 
         NumDValueChanged(cboClockType5, nudTime5.Value, lblWH_Time5)

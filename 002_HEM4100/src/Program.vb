@@ -1,7 +1,7 @@
 Imports SmartGenHEM
 Imports HEM
 
-Module Program
+Public Module Program
     ''' <summary>
     ''' 读设置，建立型号并交给主窗口，先显示升级检测窗口（由它显示主窗口）。主窗口关闭时程序结束；
     ''' 升级窗口关闭而主窗口未显示时程序也结束。

@@ -2,7 +2,8 @@
 ' Usage: mono HEMDevice.exe STOREFILE PTYPATH
 ' Answers Modbus RTU functions 3, 5, 6, 16 and the flash frames 9 and 10 on PTYPATH, every
 ' answer computed from a register/coil/flash store loaded from STOREFILE, which is rewritten
-' (atomically) after every command that changes it. Store file lines:
+' (atomically) after every command that changes it. Flash frames (10) below &H8000000 write the
+' string table: byte (a - 20000) of the registers from 20000, high byte first. Store file lines:
 '   # comment             Address=1             R 100 = 4100 5 6 (decimal)
 '   C 3 = 65280 (decimal) F 8038000 = 0A0BFF    (hex address, hex bytes; FF/absent = erased)
 Imports System.Threading
@@ -127,6 +128,7 @@ Module Device
                 Say("write 16 @" & start & " x" & w)
             Case 9
                 Dim a As Long = FlashAddr(f)
+                w = (CInt(f(6)) << 8) Or f(7)
                 If w = 1 Then
                     Dim page As Long = a And Not 2047L
                     For Each k In Flash.Keys.Where(Function(x) x >= page AndAlso x < page + 2048).ToList()
@@ -142,7 +144,15 @@ Module Device
                 r = f.Take(7).ToList()
                 For i As Integer = 0 To n - 1
                     Dim v As Byte = f(7 + i)
-                    If v = &HFF Then Flash.Remove(a + i) Else Flash(a + i) = v
+                    If a < &H8000000L Then
+                        ' below the flash: the string table, byte (a - 20000) of the registers from 20000, high byte first
+                        Dim o As Long = a + i - 20000, rg As Integer = CInt(20000 + o \ 2)
+                        If o Mod 2 = 0 Then Regs(rg) = (CInt(v) << 8) Or (Regs(rg) And &HFF) Else Regs(rg) = (Regs(rg) And &HFF00) Or v
+                    ElseIf v = &HFF Then
+                        Flash.Remove(a + i)
+                    Else
+                        Flash(a + i) = v
+                    End If
                     r.AddRange(Encoding.ASCII.GetBytes(v.ToString("X2")))
                 Next
                 SaveStore()

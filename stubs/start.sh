@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Starts the program with its stand-ins: the update server (a static server on 127.0.0.1:8765 over
+# stubs/update), the stand-in controller (stubs/device on a socat pty pair under /tmp/hem) and the
+# stand-in browser (stubs/bin/xdg-open), with settings (HEM.ini beside the program) pointing at them.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+gcc -shared -fPIC -o stubs/modemlines.so stubs/modemlines.c -ldl
+dotnet build stubs/device/HEMDevice.vbproj -nologo -v q
+dotnet build 002_HEM4100/src/HEM4100.vbproj -nologo -v q
+out=002_HEM4100/src/bin/Debug/net48
+mkdir -p /tmp/hem
+cp -n stubs/device/store.txt /tmp/hem/store.txt || true
+printf 'Language=%s\nStartUpdate=1\nPortName=/tmp/hem/com\nBaudRate=9600\nModAddr=1\nComStyle=0\nUpdateServer=127.0.0.1:8765\n' "${HEM_LANGUAGE:-0}" > "$out/HEM.ini"
+python3 -m http.server 8765 --bind 127.0.0.1 --directory stubs/update >/tmp/hem/update.log 2>&1 &
+socat pty,raw,echo=0,link=/tmp/hem/dev pty,raw,echo=0,link=/tmp/hem/com &
+trap 'kill $(jobs -p) 2>/dev/null' EXIT
+sleep 1
+mono stubs/device/bin/Debug/net48/HEMDevice.exe /tmp/hem/store.txt /tmp/hem/dev > /tmp/hem/device.log &
+export MONO_IOMAP=all PATH="$PWD/stubs/bin:$PATH" LD_PRELOAD="$PWD/stubs/modemlines.so"
+if [ -n "${DISPLAY:-}" ]; then mono "$out/HEM4100.exe"; else xvfb-run -a mono "$out/HEM4100.exe"; fi

@@ -1,0 +1,100 @@
+Imports SmartGenHEM
+Imports HEM
+Imports HEM4100
+
+''' <summary>通讯周期 Main_BigCycle 对替身控制器：轮询、读写配置、历史记录、校准、字符串表。</summary>
+Public Class LinkTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub Poll_ReadsStatusAndDeadLinkResetsCycle()
+        StartMain()
+        Using dev As New Device(DefaultStore("R 0 = 6|R 102 = 1500|R 165 = 4100"))
+            Assert.True(CycleUntil(Function() Common.MonitorName = "HEM4100"))
+            Assert.False(Common.Com_Err)
+            Assert.Equal(1500, CInt(RealTimeData(2)))
+            Assert.Equal(6, CInt(BitData(0)))
+            Assert.Equal(Common._AlarmType.停机, Common.AlarmType)     'bit 1 outranks bit 2
+        End Using
+        Common.Com_Err = False
+        Common.ComCmd.RConfig = True
+        Do
+            Cycle(1)
+        Loop Until Common.WorkNum = 0
+        Assert.True(Common.ComData_Err)
+        Cycle(1)
+        Assert.Equal(12, Common.WorkNum)
+        Assert.False(Common.ComCmd.RConfig)
+    End Sub
+
+    <Fact>
+    Public Sub ReadConfig_FillsTablesAndRefreshesScreen()
+        Dim main = StartMain()
+        SelectNode(main, "EngineSet")
+        Using dev As New Device(DefaultStore("R 1104 = 1800|R 1334 = 16961 8224")), dlg As New DialogCloser()
+            Common.ComCmd.RConfig = True
+            Assert.True(CycleUntil(Function() Not Common.ComCmd.RConfig))
+            Assert.Equal(1800, CInt(BigConfig_Engine.ConfigList(4).IndataValue))
+            Assert.Equal(1800, CInt(BigConfig_Engine.ConfigList(4).ModValue))
+            Assert.Equal(1234, CInt(BigConfig_Module.ConfigList(3).IndataValue))
+            Assert.Equal("AB", Config_string.传感器1字符串)
+            Assert.Equal(1800L, Find(Of EditConfig_)(Common.fr, "EditConfig_1").CValue)
+            Pump(300)
+            Assert.Contains(Info(ParaSet_HEM4100.info_Text.读取配置完成), dlg.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteConfig_ChecksPasswordWritesGroupsAndNewLabelGlyphs()
+        Dim main = StartMain()
+        Using dev As New Device(DefaultStore("R 1203 = 4321")), dlg As New DialogCloser("1111")
+            Assert.True(CycleUntil(Function() Common.MonitorName <> ""))
+            BigConfig_Engine.ConfigList(4).IndataValue = 1700
+            'a wrong password is refused: nothing is written
+            Common.ComCmd.WConfig = True
+            Assert.True(CycleUntil(Function() Not Common.ComCmd.WConfig))
+            Assert.Equal(1500, dev.Reg(1104))
+            Assert.DoesNotContain(dev.Output, Function(l) l.StartsWith("write 16"))
+
+            'the right one: every group goes to the controller, labels encoded, new characters' glyphs and table sent
+            dlg.Answer = "4321"
+            Config_string.传感器1字符串 = "XY"
+            Config_string.维护1标签 = "泵A"
+            WriteZKFlag = True
+            Common.ComCmd.WConfig = True
+            Assert.True(CycleUntil(Function() Not Common.ComCmd.WConfig And Not Common.ComCmd.ReadUcode, 400))
+            Assert.Equal(1700, dev.Reg(1104))
+            For Each g In {1000, 1100, 1200, 1300, 1600, 1700, 1800, 1900}
+                Assert.Contains(dev.Output, Function(l) l.StartsWith("write 16 @" & g))
+            Next
+            Assert.Equal(4321, dev.Reg(1203))                     'the password is kept
+            Assert.Equal(&H5958, dev.Reg(1334))                   '"XY"
+            Assert.Contains(dev.Output, Function(l) l.StartsWith("flash 10 @803E000"))
+            Assert.Equal(1, dev.Reg(20003))                       'one label character
+            Assert.Equal(AscW("泵"), dev.Reg(20004))
+            Assert.Equal(&HFA, dev.Reg(1910) And &HFF)            'its table index in the label
+            Assert.Equal("泵", ZK.LabelStrWord)                   'read back by Case 13
+            Pump(300)
+            Assert.Contains(Info(ParaSet_HEM4100.info_Text.模块配置写入完成), dlg.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StringTable_ReadDecodesFourGroups()
+        StartMain()
+        Dim codes = String.Join(" ", "中国泵A标".Select(Function(c) AscW(c)))
+        Using dev As New Device(DefaultStore("R 20000 = 2 1 1 1 " & codes))
+            Assert.True(CycleUntil(Function() Common.WorkNum = 13))
+            Cycle(1)
+            Assert.Equal("中国", ZK.StrWord)
+            Assert.Equal("泵", ZK.OtherStrWord)
+            Assert.Equal("A", ZK.OtherStrAsc)
+            Assert.Equal("标", ZK.LabelStrWord)
+            Assert.Equal("4E2D56FD", ZK.StrWordUcode)
+        End Using
+    End Sub
+End Class
