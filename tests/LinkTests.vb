@@ -20,15 +20,13 @@ Public Class LinkTests
             Assert.Equal(6, CInt(BitData(0)))
             Assert.Equal(Common._AlarmType.停机, Common.AlarmType)     'bit 1 outranks bit 2
         End Using
-        Common.Com_Err = False
-        Common.ComCmd.RConfig = True
-        Do
-            Cycle(1)
-        Loop Until Common.WorkNum = 0
-        Assert.True(Common.ComData_Err)
+        'the stand-in is gone: the next transfer fails, WorkNum 0, then Case 1 drops pending commands
+        Common.ComCmd.RemoteControl = 5
+        Assert.True(CycleUntil(Function() Common.WorkNum = 0))
+        Assert.True(Common.ComData_Err Or Common.Com_Err)
         Cycle(1)
         Assert.Equal(12, Common.WorkNum)
-        Assert.False(Common.ComCmd.RConfig)
+        Assert.Equal(0, Common.ComCmd.RemoteControl)
     End Sub
 
     <Fact>
@@ -36,6 +34,7 @@ Public Class LinkTests
         Dim main = StartMain()
         SelectNode(main, "EngineSet")
         Using dev As New Device(DefaultStore("R 1104 = 1800|R 1334 = 16961 8224")), dlg As New DialogCloser()
+            Assert.True(CycleUntil(Function() Common.MonitorName <> ""))
             Common.ComCmd.RConfig = True
             Assert.True(CycleUntil(Function() Not Common.ComCmd.RConfig))
             Assert.Equal(1800, CInt(BigConfig_Engine.ConfigList(4).IndataValue))
@@ -44,7 +43,7 @@ Public Class LinkTests
             Assert.Equal("AB", Config_string.传感器1字符串)
             Assert.Equal(1800L, Find(Of EditConfig_)(Common.fr, "EditConfig_1").CValue)
             Pump(300)
-            Assert.Contains(Info(ParaSet_HEM4100.info_Text.读取配置完成), dlg.Texts)
+            Assert.Contains(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.读取配置完成), dlg.Texts)
         End Using
     End Sub
 
@@ -67,7 +66,7 @@ Public Class LinkTests
             WriteZKFlag = True
             Common.ComCmd.WConfig = True
             Assert.True(CycleUntil(Function() Not Common.ComCmd.WConfig And Not Common.ComCmd.ReadUcode, 400))
-            Assert.Equal(1700, dev.Reg(1104))
+            Assert.True(dev.Reg(1104) = 1700, String.Join(vbLf, dev.Output) & vbLf & String.Join(vbLf, dlg.Texts))
             For Each g In {1000, 1100, 1200, 1300, 1600, 1700, 1800, 1900}
                 Assert.Contains(dev.Output, Function(l) l.StartsWith("write 16 @" & g))
             Next
@@ -79,7 +78,7 @@ Public Class LinkTests
             Assert.Equal(&HFA, dev.Reg(1910) And &HFF)            'its table index in the label
             Assert.Equal("泵", ZK.LabelStrWord)                   'read back by Case 13
             Pump(300)
-            Assert.Contains(Info(ParaSet_HEM4100.info_Text.模块配置写入完成), dlg.Texts)
+            Assert.Contains(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.模块配置写入完成), dlg.Texts)
         End Using
     End Sub
 

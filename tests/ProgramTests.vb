@@ -70,8 +70,9 @@ Public Class ProgramTests
     Public Sub SaveAndOpen_HgmFile()
         Dim main = StartMain()
         SelectNode(main, "EngineSet")
+        Dim rated As EditConfig_ = Find(Of EditConfig_)(Common.fr, "EditConfig_1")
         Dim f As String = Path.Combine(Path.GetTempPath(), "t" & Guid.NewGuid().ToString("N") & ".hgm")
-        BigConfig_Engine.ConfigList(4).IndataValue = 1800
+        rated.CValue = 1800      'the open screen's edit is written back before saving
         BigConfig_Maintenance.ConfigList(99).IndataValue = 7
         Assert.True(FrmMain.Hem.SaveFile(f))
         Dim doc As New XmlDocument
@@ -82,18 +83,18 @@ Public Class ProgramTests
         Assert.Equal("1800", doc.SelectSingleNode("//Engine/N0005").Attributes("Value").Value)
 
         'Open: the tables take the file's values and the open screen shows them
-        BigConfig_Engine.ConfigList(4).IndataValue = 1000
+        rated.CValue = 1000
         BigConfig_Maintenance.ConfigList(99).IndataValue = 0
         Assert.True(FrmMain.Hem.LoadFile(f))
         Assert.Equal(7, CInt(BigConfig_Maintenance.ConfigList(99).IndataValue))
-        Assert.Equal(1800L, Find(Of EditConfig_)(Common.fr, "EditConfig_1").CValue)
+        Assert.Equal(1800, CInt(BigConfig_Engine.ConfigList(4).IndataValue))
+        Assert.Equal(1800L, rated.CValue)
 
-        'a name without .hgm, or another controller's file, is refused
+        'a name without .hgm, or another controller's file, is refused and changes nothing
         Assert.False(FrmMain.Hem.SaveFile(Path.ChangeExtension(f, ".xml")))
-        File.WriteAllText(f, File.ReadAllText(f).Replace(">HEM4100<", ">HEM4200<"))
-        BigConfig_Engine.ConfigList(4).IndataValue = 1000
+        File.WriteAllText(f, File.ReadAllText(f).Replace(">HEM4100<", ">HEM4200<").Replace("Value=""1800""", "Value=""900"""))
         Assert.False(FrmMain.Hem.LoadFile(f))
-        Assert.Equal(1000, CInt(BigConfig_Engine.ConfigList(4).IndataValue))
+        Assert.Equal(1800, CInt(BigConfig_Engine.ConfigList(4).IndataValue))
         File.Delete(f)
     End Sub
 End Class

@@ -13,6 +13,8 @@ Public Class FrmMain
         Common.TopLable = TopLable
         Common.ProgressBar = ProgressBar1
         Common.BtnCancel = BtnCancel
+        'Mono 下最大化的 MDI 子窗体若随内容自动伸缩会不停地改变大小；最大化时由 AutoScroll 显示超出部分
+        AddHandler Controls.OfType(Of MdiClient)().First().ControlAdded, Sub(s, ev) ev.Control.AutoSize = False
         Linguister()
         Hem.LoadTree(TreeView1)
         Timer1.Enabled = True

@@ -76,9 +76,9 @@ Public Class Frm_UpDate
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Click_OnLineUpdate = False Then
-            System.Diagnostics.Process.Start(httpURL_Exe + NetVersion + ".rar")
+            OpenURL(httpURL_Exe + NetVersion + ".rar")
         Else
-            System.Diagnostics.Process.Start(httpURL_Exe + NetVersion + ".rar")
+            OpenURL(httpURL_Exe + NetVersion + ".rar")
         End If
 
         Me.Close()
@@ -237,6 +237,8 @@ Public Class Frm_UpDate
                     xmlDoc.Load(httpResponse.GetResponseStream())
                 Catch ex As Exception
                     Return ReturnInfo.文件格式错误
+                Finally
+                    httpResponse.Close()    '释放连接，否则再检测两次后请求等不到连接而超时
                 End Try
 
                 Try
@@ -395,7 +397,16 @@ Public Class Frm_UpDate
     End Function
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.vendor.example")
+        OpenURL("http://www.vendor.example")
+    End Sub
+
+    '在浏览器中打开网址（Mono 下 Process.Start(网址) 不调用浏览器，改由 xdg-open 打开）
+    Private Sub OpenURL(ByVal URL As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", URL)
+        Else
+            System.Diagnostics.Process.Start(URL)
+        End If
     End Sub
     
 End Class

@@ -11,7 +11,12 @@ Partial Public Class Frm_Maintenance
             AddComboItem(Cbo, MaintainAction_C, MaintainAction_TW, MaintainAction_E)
         Next
         Call ReadValue()
-        Call GetContrClock()
+        Try
+            Call GetContrClock()
+        Catch ex As Exception
+            ' 控制器日期无效（如链路刚通、实时数据还未读到）时同通讯出错一样按电脑时间。
+            controllerClock = Date.Now
+        End Try
         frmLoad = True
         ' ReadValue 时控制器时钟还未取得，到期时间按取得的时钟重算一遍。
         cboClockType1_SelectedIndexChanged(cboClockType1, EventArgs.Empty)

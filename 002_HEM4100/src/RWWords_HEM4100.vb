@@ -376,7 +376,7 @@ LableA:
             value(4) = ((StartAddr + flag / 2) >> 8) And &HFF
             value(5) = (StartAddr + flag / 2) And &HFF
             value(6) = Num / 2
-            If ZK.WritingZK Then
+            If ZK.WritingZK And Data1 >= MaxLen Then   '不足一帧时不算进度（否则除以 0）
                 If ZK.WritingLang Then
                     ProgressBar.Value = 15 + (((Data1 \ MaxLen) - (DataLeng \ MaxLen)) * 30) / (Data1 \ MaxLen)
                 Else
