@@ -96,4 +96,43 @@ Public Class LinkTests
             Assert.Equal("4E2D56FD", ZK.StrWordUcode)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EventLog_ReadShowsRecordsAndClearEmptiesLog()
+        Dim main = StartMain()
+        SelectNode(main, "Event Log and Module Info")
+        Using dev As New Device(DefaultStore("R 400 = 5 26 12 16 10 20 30 0 7 26 12 17 8 0 5")), dlg As New DialogCloser()
+            Assert.True(CycleUntil(Function() Common.MonitorName <> ""))
+            Find(Of Button)(Common.fr, "btnRead").PerformClick()
+            Assert.True(CycleUntil(Function() Not Common.ComCmd.ReadEventLog))
+            Pump(700)
+            Dim list As ListView = Find(Of ListView)(Common.fr, "ListView1")
+            Assert.Equal({"5 2026-12-16 10:20:30", "7 2026-12-17 08:00:05"}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(2).Text).ToArray())
+            Assert.Contains(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.读历史记录成功), dlg.Texts)
+
+            Find(Of Button)(Common.fr, "btnClear").PerformClick()
+            Assert.True(CycleUntil(Function() Not Common.ComCmd.ClrEventLog))
+            Pump(700)
+            Assert.Equal(0, dev.Reg(400) + dev.Reg(408) + dev.Reg(414))
+            Assert.Equal(0, list.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Calibration_WritesBufferFromStartRegisterSkipping65535()
+        Dim main = StartMain()
+        SelectNode(main, "TimeAdjust")
+        Using dev As New Device(DefaultStore("R 300 = 9 9 9 9 9 9 0 100 30 12 0 500"))
+            Assert.True(CycleUntil(Function() JZSJData(7) = 100))
+            Pump(700)
+            Dim starts As NumericUpDown = Find(Of NumericUpDown)(Common.fr, "nudStarts")
+            Assert.Equal(12D, starts.Value)
+            starts.Value = 15
+            Find(Of Button)(Common.fr, "btnWrite").PerformClick()
+            Assert.True(CycleUntil(Function() Common.ComCmd.WriteJZData = 0))
+            Assert.Equal({9, 9, 9, 9, 9, 9, 0, 100, 30, 15, 0, 500}, Enumerable.Range(300, 12).Select(Function(a) dev.Reg(a)).ToArray())
+            Assert.DoesNotContain(dev.Output, Function(l) l.StartsWith("write 6 @300 "))   'the clock words were 65535: skipped
+            Assert.Contains(dev.Output, Function(l) l.StartsWith("write 6 @309 = 15"))
+        End Using
+    End Sub
 End Class

@@ -90,8 +90,8 @@ Public Class ScreenTests
             .ConfigList(1).IndataValue = 300
             .ConfigList(3).IndataValue = 30
             .ConfigList(2).IndataValue = 2          '指示
-            .ConfigList(21).IndataValue = 40000     '超出 30000：取最大值
-            .ConfigList(27).IndataValue = 5         '超出选项：取最后一项
+            .ConfigList(21).IndataValue = 30000
+            .ConfigList(27).IndataValue = 1
             .ConfigList(47).IndataValue = 0         '维护3：运行时间，不显示到期时间
         End With
         Config_string.维护1标签 = "泵"

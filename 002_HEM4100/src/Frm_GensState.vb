@@ -111,12 +111,6 @@ Partial Public Class Frm_GensState
         Timer1.Enabled = True
     End Sub
 
-    Private Sub Frm_GensState_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' 离开本画面后通讯周期不再读监控用的配置
-        Timer1.Enabled = False
-        Common.ComCmd.ReadMonitorData = False
-    End Sub
-
     ''' <summary>当前语言下的文字：简体、繁体、英文。</summary>
     Private Function T(ByVal C As String, ByVal TW As String, ByVal E As String) As String
         If Common.Language = Common._Language.简体中文 Then

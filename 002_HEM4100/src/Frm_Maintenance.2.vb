@@ -11,12 +11,7 @@ Partial Public Class Frm_Maintenance
             AddComboItem(Cbo, MaintainAction_C, MaintainAction_TW, MaintainAction_E)
         Next
         Call ReadValue()
-        Try
-            Call GetContrClock()
-        Catch ex As Exception
-            ' 控制器日期无效（如链路刚通、实时数据还未读到）时同通讯出错一样按电脑时间。
-            controllerClock = Date.Now
-        End Try
+        Call GetContrClock()
         frmLoad = True
         ' ReadValue 时控制器时钟还未取得，到期时间按取得的时钟重算一遍。
         cboClockType1_SelectedIndexChanged(cboClockType1, EventArgs.Empty)
@@ -42,58 +37,58 @@ Partial Public Class Frm_Maintenance
     End Sub
 
     ''' <summary>
-    ''' WriteValue 的逆过程：同样每个定时器 20 项一块。超出控件范围的值取最近的边界，
-    ''' 超出选项数的下拉框取最后一项。
+    ''' WriteValue 的逆过程：同样每个定时器 20 项一块。表中的值须在控件的范围和选项数之内，
+    ''' 否则赋值出错。
     ''' </summary>
     Private Sub ReadValue() '读取数值
-        cboClockType1.SelectedIndex = CboIndex(cboClockType1, 7)
+        cboClockType1.SelectedIndex = BigConfig_Maintenance.ConfigList(7).IndataValue
         chkWH1.Checked = BigConfig_Maintenance.ConfigList(0).IndataValue <> 0
-        nudTime1.Value = NudValue(nudTime1, 1)
-        cboAction1.SelectedIndex = CboIndex(cboAction1, 2)
-        nudTime1A.Value = NudValue(nudTime1A, 3)
-        cboAction1A.SelectedIndex = CboIndex(cboAction1A, 4)
-        nudTime1B.Value = NudValue(nudTime1B, 5)
-        cboAction1B.SelectedIndex = CboIndex(cboAction1B, 6)
+        nudTime1.Value = BigConfig_Maintenance.ConfigList(1).IndataValue
+        cboAction1.SelectedIndex = BigConfig_Maintenance.ConfigList(2).IndataValue
+        nudTime1A.Value = BigConfig_Maintenance.ConfigList(3).IndataValue
+        cboAction1A.SelectedIndex = BigConfig_Maintenance.ConfigList(4).IndataValue
+        nudTime1B.Value = BigConfig_Maintenance.ConfigList(5).IndataValue
+        cboAction1B.SelectedIndex = BigConfig_Maintenance.ConfigList(6).IndataValue
         chkReset1.Checked = BigConfig_Maintenance.ConfigList(8).IndataValue <> 0
 
-        cboClockType2.SelectedIndex = CboIndex(cboClockType2, 27)
+        cboClockType2.SelectedIndex = BigConfig_Maintenance.ConfigList(27).IndataValue
         chkWH2.Checked = BigConfig_Maintenance.ConfigList(20).IndataValue <> 0
-        nudTime2.Value = NudValue(nudTime2, 21)
-        cboAction2.SelectedIndex = CboIndex(cboAction2, 22)
-        nudTime2A.Value = NudValue(nudTime2A, 23)
-        cboAction2A.SelectedIndex = CboIndex(cboAction2A, 24)
-        nudTime2B.Value = NudValue(nudTime2B, 25)
-        cboAction2B.SelectedIndex = CboIndex(cboAction2B, 26)
+        nudTime2.Value = BigConfig_Maintenance.ConfigList(21).IndataValue
+        cboAction2.SelectedIndex = BigConfig_Maintenance.ConfigList(22).IndataValue
+        nudTime2A.Value = BigConfig_Maintenance.ConfigList(23).IndataValue
+        cboAction2A.SelectedIndex = BigConfig_Maintenance.ConfigList(24).IndataValue
+        nudTime2B.Value = BigConfig_Maintenance.ConfigList(25).IndataValue
+        cboAction2B.SelectedIndex = BigConfig_Maintenance.ConfigList(26).IndataValue
         chkReset2.Checked = BigConfig_Maintenance.ConfigList(28).IndataValue <> 0
 
-        cboClockType3.SelectedIndex = CboIndex(cboClockType3, 47)
+        cboClockType3.SelectedIndex = BigConfig_Maintenance.ConfigList(47).IndataValue
         chkWH3.Checked = BigConfig_Maintenance.ConfigList(40).IndataValue <> 0
-        nudTime3.Value = NudValue(nudTime3, 41)
-        cboAction3.SelectedIndex = CboIndex(cboAction3, 42)
-        nudTime3A.Value = NudValue(nudTime3A, 43)
-        cboAction3A.SelectedIndex = CboIndex(cboAction3A, 44)
-        nudTime3B.Value = NudValue(nudTime3B, 45)
-        cboAction3B.SelectedIndex = CboIndex(cboAction3B, 46)
+        nudTime3.Value = BigConfig_Maintenance.ConfigList(41).IndataValue
+        cboAction3.SelectedIndex = BigConfig_Maintenance.ConfigList(42).IndataValue
+        nudTime3A.Value = BigConfig_Maintenance.ConfigList(43).IndataValue
+        cboAction3A.SelectedIndex = BigConfig_Maintenance.ConfigList(44).IndataValue
+        nudTime3B.Value = BigConfig_Maintenance.ConfigList(45).IndataValue
+        cboAction3B.SelectedIndex = BigConfig_Maintenance.ConfigList(46).IndataValue
         chkReset3.Checked = BigConfig_Maintenance.ConfigList(48).IndataValue <> 0
 
-        cboClockType4.SelectedIndex = CboIndex(cboClockType4, 67)
+        cboClockType4.SelectedIndex = BigConfig_Maintenance.ConfigList(67).IndataValue
         chkWH4.Checked = BigConfig_Maintenance.ConfigList(60).IndataValue <> 0
-        nudTime4.Value = NudValue(nudTime4, 61)
-        cboAction4.SelectedIndex = CboIndex(cboAction4, 62)
-        nudTime4A.Value = NudValue(nudTime4A, 63)
-        cboAction4A.SelectedIndex = CboIndex(cboAction4A, 64)
-        nudTime4B.Value = NudValue(nudTime4B, 65)
-        cboAction4B.SelectedIndex = CboIndex(cboAction4B, 66)
+        nudTime4.Value = BigConfig_Maintenance.ConfigList(61).IndataValue
+        cboAction4.SelectedIndex = BigConfig_Maintenance.ConfigList(62).IndataValue
+        nudTime4A.Value = BigConfig_Maintenance.ConfigList(63).IndataValue
+        cboAction4A.SelectedIndex = BigConfig_Maintenance.ConfigList(64).IndataValue
+        nudTime4B.Value = BigConfig_Maintenance.ConfigList(65).IndataValue
+        cboAction4B.SelectedIndex = BigConfig_Maintenance.ConfigList(66).IndataValue
         chkReset4.Checked = BigConfig_Maintenance.ConfigList(68).IndataValue <> 0
 
-        cboClockType5.SelectedIndex = CboIndex(cboClockType5, 87)
+        cboClockType5.SelectedIndex = BigConfig_Maintenance.ConfigList(87).IndataValue
         chkWH5.Checked = BigConfig_Maintenance.ConfigList(80).IndataValue <> 0
-        nudTime5.Value = NudValue(nudTime5, 81)
-        cboAction5.SelectedIndex = CboIndex(cboAction5, 82)
-        nudTime5A.Value = NudValue(nudTime5A, 83)
-        cboAction5A.SelectedIndex = CboIndex(cboAction5A, 84)
-        nudTime5B.Value = NudValue(nudTime5B, 85)
-        cboAction5B.SelectedIndex = CboIndex(cboAction5B, 86)
+        nudTime5.Value = BigConfig_Maintenance.ConfigList(81).IndataValue
+        cboAction5.SelectedIndex = BigConfig_Maintenance.ConfigList(82).IndataValue
+        nudTime5A.Value = BigConfig_Maintenance.ConfigList(83).IndataValue
+        cboAction5A.SelectedIndex = BigConfig_Maintenance.ConfigList(84).IndataValue
+        nudTime5B.Value = BigConfig_Maintenance.ConfigList(85).IndataValue
+        cboAction5B.SelectedIndex = BigConfig_Maintenance.ConfigList(86).IndataValue
         chkReset5.Checked = BigConfig_Maintenance.ConfigList(88).IndataValue <> 0
 
         ReadStrValue(txtBQ1, Config_string.维护1标签)
@@ -102,16 +97,6 @@ Partial Public Class Frm_Maintenance
         ReadStrValue(txtBQ4, Config_string.维护4标签)
         ReadStrValue(txtBQ5, Config_string.维护5标签)
     End Sub
-
-    ''' <summary>表中第 i 项，限在 Nud 的 Minimum 到 Maximum 之间。</summary>
-    Private Function NudValue(ByVal Nud As NumericUpDown, ByVal i As Integer) As Decimal
-        Return Min(Max(CDec(BigConfig_Maintenance.ConfigList(i).IndataValue), Nud.Minimum), Nud.Maximum)
-    End Function
-
-    ''' <summary>表中第 i 项作为选项序号，不超过最后一项。</summary>
-    Private Function CboIndex(ByVal Cbo As ComboBox, ByVal i As Integer) As Integer
-        Return Min(CInt(BigConfig_Maintenance.ConfigList(i).IndataValue), Cbo.Items.Count - 1)
-    End Function
 
     ''' <summary>空标签显示灰色提示文字，否则黑色显示标签。</summary>
     Private Sub ReadStrValue(ByVal UserText As TextBox, ByVal str As String)
