@@ -157,17 +157,13 @@ Public Module TestKit
             Common.ModAddr = 1
         End Sub
 
-        ''' <summary>存储文件里的寄存器（未列出的为 0）。</summary>
-        Public Function Registers() As Dictionary(Of Integer, Integer)
-            Return Parse("R")
-        End Function
-
         Public Function Coils() As Dictionary(Of Integer, Integer)
             Return Parse("C")
         End Function
 
+        ''' <summary>存储文件里的寄存器（未列出的为 0）。</summary>
         Public Function Reg(ByVal Addr As Integer) As Integer
-            Dim r = Registers()
+            Dim r = Parse("R")
             Return If(r.ContainsKey(Addr), r(Addr), 0)
         End Function
 
