@@ -10,7 +10,8 @@ dotnet build 002_HEM4100/src/HEM4100.vbproj -nologo -v q
 out=002_HEM4100/src/bin/Debug/net48
 mkdir -p /tmp/hem
 cp -n stubs/device/store.txt /tmp/hem/store.txt || true
-printf 'Language=%s\nStartUpdate=1\nPortName=/tmp/hem/com\nBaudRate=9600\nModAddr=1\nComStyle=0\nUpdateServer=127.0.0.1:8765\n' "${HEM_LANGUAGE:-0}" > "$out/HEM.ini"
+su=$(sed -n 's/^StartUpdate=\([01]\).*/\1/p' "$out/HEM.ini" 2>/dev/null || true)
+printf 'Language=%s\nStartUpdate=%s\nPortName=/tmp/hem/com\nBaudRate=9600\nModAddr=1\nComStyle=0\nUpdateServer=127.0.0.1:8765\n' "${HEM_LANGUAGE:-0}" "${su:-1}" > "$out/HEM.ini"
 python3 -m http.server 8765 --bind 127.0.0.1 --directory stubs/update >/tmp/hem/update.log 2>&1 &
 socat pty,raw,echo=0,link=/tmp/hem/dev pty,raw,echo=0,link=/tmp/hem/com &
 trap 'kill $(jobs -p) 2>/dev/null' EXIT
