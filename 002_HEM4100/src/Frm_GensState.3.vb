@@ -114,13 +114,7 @@ Partial Public Class Frm_GensState
     ''' <summary>当前语言表中第 Value 项；Value 为 0 或超出表时返回 DefaultName。</summary>
     Private Function TableName(ByVal Value As Integer, ByVal Items_C() As String, ByVal Items_TW() As String, ByVal Items_E() As String, ByVal DefaultName As String) As String
         If Value <= 0 Or Value > UBound(Items_C) Then Return DefaultName
-        If Language = _Language.简体中文 Then
-            Return Items_C(Value)
-        ElseIf Language = _Language.繁体中文 Then
-            Return Items_TW(Value)
-        Else
-            Return Items_E(Value)
-        End If
+        Return T(Items_C(Value), Items_TW(Value), Items_E(Value))
     End Function
 
     ''' <summary>输出口设为远程控制（OutputRemoteControl）时合、分按钮才可用。</summary>
@@ -143,9 +137,9 @@ Partial Public Class Frm_GensState
         ElseIf ListNo <> 5 And Index >= AlarmSensorBase And Index < AlarmSensorBase + 8 Then
             Lbl = Choose((Index - AlarmSensorBase) \ 2 + 1, Monitor_string.传感器3字符串, Monitor_string.传感器4字符串, Monitor_string.传感器5字符串, Monitor_string.传感器6字符串)
             If (Index - AlarmSensorBase) Mod 2 = 0 Then
-                Suffix = IIf(Language = _Language.English, " High", "高")
+                Suffix = T("高", "高", " High")
             Else
-                Suffix = IIf(Language = _Language.English, " Low", "低")
+                Suffix = T("低", "低", " Low")
             End If
         End If
         If IsBlankLabel(Lbl) Then Return DefaultName
