@@ -93,7 +93,7 @@ Public Class GensStateTests
         '组关闭：ECU 数据组、燃油压力单位 0；流量单位换成 L/s；用户标签代替传感器名
         BigConfig_Engine.ConfigList(Config_Engine.涡轮增压排气压力显示单位).ModValue = 0
         BigConfig_Sensor.ConfigList(Config_Sensor.燃油压力单位).ModValue = 0
-        BigConfig_Sensor.ConfigList(Config_Sensor.浓度显示单位).ModValue = 1
+        BigConfig_Sensor.ConfigList(Config_Sensor.流量显示单位).ModValue = 1
         SetLabel(BigConfig_Sensor, Config_Sensor.传感器3字符串, "Oil Temp")
         Tick()
         Assert.False(Find(Of GroupBox)(fr, "GroupBox3").Enabled)

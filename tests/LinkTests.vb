@@ -62,6 +62,7 @@ Public Class LinkTests
             'the right one: every group goes to the controller, labels encoded, new characters' glyphs and table sent
             dlg.Answer = "4321"
             Config_string.传感器1字符串 = "XY"
+            BigConfig_Maintenance.ConfigList(19).IndataValue = &H4242   'left by an earlier, longer label
             Config_string.维护1标签 = "泵A"
             WriteZKFlag = True
             Common.ComCmd.WConfig = True
@@ -76,6 +77,7 @@ Public Class LinkTests
             Assert.Equal(1, dev.Reg(20003))                       'one label character
             Assert.Equal(AscW("泵"), dev.Reg(20004))
             Assert.Equal(&HFA, dev.Reg(1910) And &HFF)            'its table index in the label
+            Assert.Equal(&H2020, dev.Reg(1919))                   'the rest of the label is spaces, the tenth register too
             Assert.Equal("泵", ZK.LabelStrWord)                   'read back by Case 13
             Pump(300)
             Assert.Contains(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.模块配置写入完成), dlg.Texts)

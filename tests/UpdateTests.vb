@@ -5,7 +5,8 @@ Imports HEM
 
 ''' <summary>
 ''' 升级检测窗口 Frm_UpDate，如程序启动（Click_OnLineUpdate False）或菜单“检查更新”（True）时那样显示。
-''' 升级服务器是测试自己在 127.0.0.1 空闲端口上开的 HttpListener（按路径答文件内容，没有的路径答 404），
+''' 升级服务器是测试自己在 localhost 空闲端口上开的 HTTPS HttpListener（按路径答文件内容，没有的路径答 404；证书由
+''' tests/run.sh 经 stubs/update/cert.sh 做好并设为可信，复制成此端口的），
 ''' 浏览器是 stubs/bin/xdg-open（放到 PATH 最前，打开的网址记在 XDG_OPEN_LOG 指向的文件里）。
 ''' </summary>
 Public Class UpdateTests
@@ -34,7 +35,11 @@ Public Class UpdateTests
         Newer = Shift(Cur, 1)
         Older = Shift(Cur, -1)
 
-        Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        Dim certs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono", "httplistener")
+        For Each ext In {".cer", ".pvk"}
+            File.Copy(Path.Combine(certs, "localhost" & ext), Path.Combine(certs, Port & ext), True)
+        Next
+        Server.Prefixes.Add("https://localhost:" & Port & "/")
         Server.Start()
         Server.BeginGetContext(AddressOf Answer, Nothing)
 
@@ -43,7 +48,7 @@ Public Class UpdateTests
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", Log)
 
         If File.Exists(Ini) Then OldIni = File.ReadAllText(Ini)
-        File.WriteAllText(Ini, "Language=0" & vbLf & "StartUpdate=1" & vbLf & "PortName=/nonexistent" & vbLf & "UpdateServer=127.0.0.1:" & Port & vbLf)
+        File.WriteAllText(Ini, "Language=0" & vbLf & "StartUpdate=1" & vbLf & "PortName=/nonexistent" & vbLf & "UpdateServer=localhost:" & Port & vbLf)
         FrmMain.Hem = New HEM4100.HEM4100("HEM4100")
         '曾见指针停在窗口上时 Mono 的 DoEvents 一直取到消息（SetCursor）而不返回：把指针移到屏幕角上
         Cursor.Position = New Drawing.Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
@@ -157,7 +162,7 @@ Public Class UpdateTests
         '同一版本、旧版本、服务器不通：显示主窗口，关闭本窗口
         For Each v In {Cur, Older, Nothing}
             Offer(v)
-            If v Is Nothing Then SetIni("UpdateServer", "127.0.0.1:" & FreePort())
+            If v Is Nothing Then SetIni("UpdateServer", "localhost:" & FreePort())
             Dim f = Open(False)
             Assert.True(f.IsDisposed, v)
             Assert.True(MainWindow().Visible, v)
@@ -168,8 +173,8 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub OnDemand_ShowsNetworkFileAndVersionOutcomes()
-        Dim down As String = "127.0.0.1:" & FreePort()
-        Dim up As String = "127.0.0.1:" & Port
+        Dim down As String = "localhost:" & FreePort()
+        Dim up As String = "localhost:" & Port
         '服务器、版本（Nothing：没有文件；"x"：不是 XML）、文字、可升级、有更新内容
         Dim cases(,) As Object = {
             {down, Newer, Info(ParaSet.info_Text.网络检测失败), False, False},
@@ -178,7 +183,7 @@ Public Class UpdateTests
             {up, Newer, "当前版本:V" & Cur & vbCrLf & "最新版本:" & Newer, True, True},
             {up, Cur, "当前版本:V" & Cur & vbCrLf & "您的测试软件已经是最新版本!", False, False},
             {up, Older, "当前版本:V" & Cur & vbCrLf & "您的测试软件已经是最新版本!", False, False},
-            {up, "1.0.0.10", "版本号有误，请通知厂商！", False, False}}
+            {up, "1.0.0", "版本号有误，请通知厂商！", False, False}}
         For i As Integer = 0 To cases.GetLength(0) - 1
             SetIni("UpdateServer", cases(i, 0))
             If cases(i, 1) = "x" Then
@@ -211,7 +216,7 @@ Public Class UpdateTests
         Assert.Equal({"http://www.vendor.example"}, Opened(1))
         Find(Of Button)(f, "Button1").PerformClick()
         Pump()
-        Assert.Equal({"http://www.vendor.example", "http://127.0.0.1:" & Port & "/data/download/HEM4100" & Newer & ".rar"}, Opened(2))
+        Assert.Equal({"http://www.vendor.example", "https://localhost:" & Port & "/data/download/HEM4100" & Newer & ".rar"}, Opened(2))
         '启动时选升级：窗口关闭，不进主窗口（程序结束）
         Assert.True(f.IsDisposed)
         Assert.Null(MainWindow())
@@ -223,7 +228,7 @@ Public Class UpdateTests
         Dim f = Open(False)
         Find(Of CheckBox)(f, "CheckBox1").Checked = True
         Assert.Contains("StartUpdate=0", File.ReadAllLines(Ini))
-        Assert.Contains("UpdateServer=127.0.0.1:" & Port, File.ReadAllLines(Ini))
+        Assert.Contains("UpdateServer=localhost:" & Port, File.ReadAllLines(Ini))
         Find(Of Button)(f, "Button2").PerformClick()     '暂不升级
         Pump()
         Assert.True(f.IsDisposed)

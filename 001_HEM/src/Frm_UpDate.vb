@@ -12,8 +12,8 @@ Public Class Frm_UpDate
         网络连接超时
     End Enum
 
-    Private httpURL_XML As String = "http://www.vendor.example/data/download/HEM4100.xml"
-    Private httpURL_Exe As String = "http://www.vendor.example/data/download/HEM4100"
+    Private httpURL_XML As String = "https://www.vendor.example/data/download/HEM4100.xml"
+    Private httpURL_Exe As String = "https://www.vendor.example/data/download/HEM4100"
     Private httpIP_Ping As String = "203.0.113.10"
     Private xmlDoc As New XmlDocument()
     Dim CurXmlNode As XmlNode
@@ -262,6 +262,7 @@ Public Class Frm_UpDate
             End If
 
         Catch ex As WebException
+            If ex.Response IsNot Nothing Then ex.Response.Close()   '服务器答了错误（如 404）也释放连接
             Select Case ex.Status
                 Case WebExceptionStatus.ProtocolError
                     Return ReturnInfo.软件还未上传
@@ -330,7 +331,7 @@ Public Class Frm_UpDate
                 End If
             Next
         End If
-        Me.TreeView1.Nodes(0).ExpandAll()
+        If Me.TreeView1.Nodes.Count > 0 Then Me.TreeView1.Nodes(0).ExpandAll()
     End Sub
 
     Private Sub RecTreeNode(ByVal TNode As TreeNode, ByVal XN As XmlNode)
@@ -361,7 +362,7 @@ Public Class Frm_UpDate
         Dim arrVer2() As String
 
         Dim i As Byte
-        Dim ChkExp As String = "^(\d\.){3}\d$"   '版本号测试正则
+        Dim ChkExp As String = "^(\d+\.){3}\d+$"   '版本号测试正则
         Dim reg1 As New Regex(ChkExp)
 
         Ver1 = Trim(Ver1.Replace("V", ""))

@@ -17,8 +17,8 @@ Partial Public Class Frm_GensState
         Else
             ReadMonitorData = True
         End If
-        FlowUnit = BigConfig_Sensor.ConfigList(Mod_Enum_HEM4100.Config_Sensor.浓度显示单位).ModValue
-        Capacity = BigConfig_Sensor.ConfigList(Mod_Enum_HEM4100.Config_Sensor.流量显示单位).ModValue
+        FlowUnit = BigConfig_Sensor.ConfigList(Mod_Enum_HEM4100.Config_Sensor.流量显示单位).ModValue
+        Capacity = BigConfig_Sensor.ConfigList(Mod_Enum_HEM4100.Config_Sensor.浓度显示单位).ModValue
 
         Try
 
@@ -558,7 +558,7 @@ Partial Public Class Frm_GensState
             LblV_101.Text = "20" & Format(RealTimeData(73), "00") & "-" & Format(RealTimeData(74), "00") & "-" & Format(RealTimeData(75), "00")
             LblV_102.Text = Format(RealTimeData(77), "00") & ":" & Format(RealTimeData(78), "00") & ":" & Format(RealTimeData(79), "00")
 
-            Dim Alarms1(20) As String, Alarms2(20) As String, Alarms3(20) As String, Alarms4(20) As String, Alarms5(20) As String, TempStr(95) As String
+            Dim Alarms1(95) As String, Alarms2(20) As String, Alarms3(20) As String, Alarms4(95) As String, Alarms5(63) As String, TempStr(95) As String
             N = 0
 
             If Language = _Language.简体中文 Then

@@ -181,7 +181,7 @@ Module RWWords_HEM4100
                     Num = Num + 1
                     ' New characters go to OtherStrWord for menu strings or to LabelStrWord for
                     ' labels, never both. ByteNum collects the characters added.
-                    If InStr(ZK.StrWord, StrData, CompareMethod.Text) = 0 And InStr(ZK.OtherStrWord, StrData, CompareMethod.Text) = 0 Then
+                    If StrData <> " " And InStr(ZK.StrWord, StrData, CompareMethod.Text) = 0 And InStr(ZK.OtherStrWord, StrData, CompareMethod.Text) = 0 Then
                         If LabelStr = False Then
                             ZK.OtherStrWord = ZK.OtherStrWord & StrData
                             ' Adding 65536 forces five hex digits, and Mid drops the leading 1.
@@ -244,8 +244,12 @@ Module RWWords_HEM4100
                     If Zi0 = 0 Then
                         Zi0 = InStr(ZK.OtherStrWord, St, CompareMethod.Text) + Len(ZK.StrWord)
                         ' When InStr misses, Zi0 equals Len(StrWord), which is how a miss in
-                        ' OtherStrWord is detected before LabelStrWord is tried.
-                        If Zi0 = Len(ZK.StrWord) Then Zi0 = InStr(ZK.LabelStrWord, St, CompareMethod.Text) + Len(ZK.StrWord) + Len(ZK.OtherStrWord)
+                        ' OtherStrWord is detected before LabelStrWord is tried. A miss there too
+                        ' leaves Zi0 at 0.
+                        If Zi0 = Len(ZK.StrWord) Then
+                            Zi0 = InStr(ZK.LabelStrWord, St, CompareMethod.Text)
+                            If Zi0 > 0 Then Zi0 = Zi0 + Len(ZK.StrWord) + Len(ZK.OtherStrWord)
+                        End If
                     End If
                     If Zi0 = 0 Then
                         ' A character found in none of the tables is written as a space pair.
@@ -290,7 +294,7 @@ Module RWWords_HEM4100
             If Zi = &H1FF Then Zi = &H20
             Zi0 = &H20 : i0 = &H20
             For i = ii + i To 20
-                If (i + ii - 1) Mod 2 = 1 Then  '偶数个字节是汉字的话，下一个字符也成为一个位置，若是奇数字节，其下一个字符的低位置补个空格成为一个位置
+                If (i - 1) Mod 2 = 1 Then  '偶数个字节是汉字的话，下一个字符也成为一个位置，若是奇数字节，其下一个字符的低位置补个空格成为一个位置
                     RWcon.ConfigList(N + k).IndataValue = (Zi0 << 8) + Zi
                     k = k + 1
                     Zi = &H20

@@ -428,6 +428,7 @@ Module WorkMain_HEM4100
                                                                     WorkNum = 0
                                                                     ComCmd.WConfig = False
                                                                     ProgressBar.Visible = False
+                                                                    BtnCancel.Visible = False
                                                                     RestoreInitPassword()
                                                                     MsgBox(Info(ParaSet_HEM4100.info_Text.写入数据失败), MsgBoxStyle.Information, Info(ParaSet_HEM4100.info_Text.提示))
                                                                 Else
@@ -544,7 +545,7 @@ Module WorkMain_HEM4100
                             ' throws.
                             For kp = 0 To JZDataBuf.Length - 1
                                 If JZDataBuf(kp) <> 65535 Then
-                                    If Not ReadWriteData(0, 6, CUShort((ComCmd.WriteJZData And &HFFFF&) + kp), CUShort(JZDataBuf(kp)), 0) Then
+                                    If Not ReadWriteData(ModAddr, 6, CUShort((ComCmd.WriteJZData And &HFFFF&) + kp), CUShort(JZDataBuf(kp)), 0) Then
                                         WorkNum = 0
                                         ComCmd.WriteJZData = 0
                                         Exit Sub

@@ -1,6 +1,7 @@
 ' Stand-in for the HEM4100 controller, for tests and tries only (not part of the program).
 ' Usage: mono HEMDevice.exe STOREFILE PTYPATH
-' Answers Modbus RTU functions 3, 5, 6, 16 and the flash frames 9 and 10 on PTYPATH, every
+' Answers Modbus RTU functions 3, 5, 6, 16 (a request to address 0, the broadcast, is carried out
+' unanswered) and the flash frames 9 and 10 (address 0 answered) on PTYPATH, every
 ' answer computed from a register/coil/flash store loaded from STOREFILE, which is rewritten
 ' (atomically) after every command that changes it. Flash frames (10) below &H8000000 write the
 ' string table: byte (a - 20000) of the registers from 20000, high byte first. Store file lines:
@@ -160,6 +161,7 @@ Module Device
             Case Else
                 Refuse(f, 1) : Return
         End Select
+        If f(0) = 0 AndAlso fn <> 9 AndAlso fn <> 10 Then Return   ' Modbus broadcast: carried out, not answered
         Send(r)
     End Sub
 
