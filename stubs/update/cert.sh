@@ -8,7 +8,11 @@
 set -euo pipefail
 d=$1
 mkdir -p "$d/.mono/httplistener"
-openssl req -x509 -newkey rsa:2048 -nodes -keyout "$d/key.pem" -out "$d/cert.pem" -days 30 -subj /CN=localhost -addext subjectAltName=DNS:localhost 2>/dev/null
+# Mono's HttpListener drops the handshake when the key's d, dP, dQ or qInv is shorter than its full
+# width (a leading zero byte, about one key in ten): make keys until one has none.
+until openssl req -x509 -newkey rsa:2048 -nodes -keyout "$d/key.pem" -out "$d/cert.pem" -days 30 -subj /CN=localhost -addext subjectAltName=DNS:localhost 2>/dev/null &&
+  openssl pkey -in "$d/key.pem" -traditional | openssl asn1parse | awk '/INTEGER/ { n++; sub(/.*l= */, ""); l[n] = $1 + 0 } END { exit !(l[4] == 256 && l[7] >= 128 && l[8] >= 128 && l[9] >= 128) }'
+do :; done
 XDG_CONFIG_HOME=$d cert-sync --user "$d/cert.pem" >/dev/null
 openssl x509 -in "$d/cert.pem" -outform DER -out "$d/.mono/httplistener/localhost.cer"
 openssl rsa -in "$d/key.pem" -outform PVK -pvk-none -out "$d/.mono/httplistener/localhost.pvk" 2>/dev/null
