@@ -8,8 +8,8 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 gcc -shared -fPIC -o stubs/modemlines.so stubs/modemlines.c -ldl
 dotnet build stubs/device/HEMDevice.vbproj -nologo -v q
-dotnet build 002_HEM4100/src/HEM4100.vbproj -nologo -v q
-out=002_HEM4100/src/bin/Debug/net48
+dotnet build HEM4100/src/HEM4100.vbproj -nologo -v q
+out=HEM4100/src/bin/Debug/net48
 mkdir -p /tmp/hem
 cp -n stubs/device/store.txt /tmp/hem/store.txt || true
 su=$(sed -n 's/^StartUpdate=\([01]\).*/\1/p' "$out/HEM.ini" 2>/dev/null || true)

@@ -7,11 +7,11 @@ Imports HEM
 ''' （stubs/device）并驱动通讯周期。
 ''' </summary>
 Public Module TestKit
-    ''' <summary>仓库根目录（含 001_HEM 的目录）。</summary>
+    ''' <summary>仓库根目录（含 HEM4100 的目录）。</summary>
     Public ReadOnly Property Root As String
         Get
             Dim d As String = AppDomain.CurrentDomain.BaseDirectory
-            Do Until Directory.Exists(Path.Combine(d, "001_HEM"))
+            Do Until Directory.Exists(Path.Combine(d, "HEM4100"))
                 d = Path.GetDirectoryName(d.TrimEnd("/"c))
             Loop
             Return d
