@@ -23,7 +23,7 @@ Public Class Frm_UpDate
     Public ChkType_Result() As String = {"有最新版本是否更新?", "您的测试软件已经是最新版本!", "您的版本号有误，请通知厂商！", "版本号有误，请通知厂商！"}
 
     Private Sub Linguister()
-        If Language = 0 Then   '中文
+        If Language = _Language.简体中文 Then   '中文
             Button1.Text = "升级"
             If Click_OnLineUpdate Then
                 Button2.Text = "取消"
@@ -33,7 +33,7 @@ Public Class Frm_UpDate
 
             CheckBox1.Text = "以后不再提醒"
             Me.Text = "检测更新"
-        ElseIf Language = 2 Then   '台语
+        ElseIf Language = _Language.繁体中文 Then   '台语
             Button1.Text = "升級"
             If Click_OnLineUpdate Then
                 Button2.Text = "取消"
@@ -106,7 +106,7 @@ Public Class Frm_UpDate
     Private Sub CheckForUpdate()
         Dim Ver1 As String
         Dim ChkType As Byte
-        Ver1 = Application.ProductVersion.ToString
+        Ver1 = Application.ProductVersion
 
         If Click_OnLineUpdate = False Then
             If SmartGenHEM.Common.StartUpdate = False Then
@@ -119,9 +119,9 @@ Public Class Frm_UpDate
             If Net_Info = ReturnInfo.OK Then
                 ChkType = ChkVersionType(Ver1, NetVersion)
                 If ChkType = 0 Then
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Latest  Version:" & NetVersion
@@ -166,9 +166,9 @@ Public Class Frm_UpDate
             Select Case ChkType
                 Case 0
                     Button1.Enabled = True
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "最新版本:" & NetVersion
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Latest  Version:" & NetVersion
@@ -176,9 +176,9 @@ Public Class Frm_UpDate
                 Case 1
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         Label1.Text = "当前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "您的测试软件已经是最新版本!"
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         Label1.Text = "當前版本:" & "V" & Ver1 & Chr(13) & Chr(10) & "您的測試軟件已經是最新版本!"
                     Else
                         Label1.Text = "Current Version:" & "V" & Ver1 & Chr(13) & Chr(10) & "Your test software is the latest version!"
@@ -186,9 +186,9 @@ Public Class Frm_UpDate
                 Case 2
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         Label1.Text = "您的版本号有误，请通知厂商！"
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         Label1.Text = "您的版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -196,9 +196,9 @@ Public Class Frm_UpDate
                 Case 3
                     Me.TreeView1.Nodes.Clear()   '清空文本框
                     Button1.Enabled = False
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         Label1.Text = "版本号有误，请通知厂商！"
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         Label1.Text = "版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -243,9 +243,9 @@ Public Class Frm_UpDate
 
                 Try
 
-                    If SmartGenHEM.Common.Language = 0 Then '中文
+                    If SmartGenHEM.Common.Language = _Language.简体中文 Then '中文
                         LoadTreeview("Chinese")
-                    ElseIf SmartGenHEM.Common.Language = 2 Then   '台语
+                    ElseIf SmartGenHEM.Common.Language = _Language.繁体中文 Then   '台语
                         LoadTreeview("Traditional")
                     Else
                         LoadTreeview("English")
@@ -287,8 +287,7 @@ Public Class Frm_UpDate
 
         Dim NodeHem As XmlNode = xmlDoc.SelectSingleNode("Controller")
         CurXmlNode = NodeHem.SelectSingleNode("//" + NodeName)
-        Dim RsStr As String = CurXmlNode.InnerText
-        Return RsStr
+        Return CurXmlNode.InnerText
 
     End Function
 
@@ -300,7 +299,7 @@ Public Class Frm_UpDate
         Dim XN As XmlNode
         Dim XNList As XmlNodeList
         Dim I As Integer
-        Dim Xx As String
+        Dim NodeTime As String
 
 
         '如果已经有子节点，清空所有子节点
@@ -312,16 +311,16 @@ Public Class Frm_UpDate
         If CurXmlNode IsNot Nothing Then
             XNList = CurXmlNode.ChildNodes
             I = 0
-            Xx = ""
+            NodeTime = ""
             For Each XN In XNList
                 If XN.NodeType = XmlNodeType.Element Then
                     If XN.Attributes("time") IsNot Nothing Then
-                        Xx = XN.Attributes("time").Value
+                        NodeTime = XN.Attributes("time").Value
                     Else
-                        Xx = ""
+                        NodeTime = ""
                     End If
 
-                    Tn = New TreeNode(XN.Name + "  " + Xx)
+                    Tn = New TreeNode(XN.Name + "  " + NodeTime)
                     Me.TreeView1.Nodes.Add(Tn)
                     RecTreeNode(Tn, XN)
                 End If
