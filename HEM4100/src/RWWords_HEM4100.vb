@@ -6,17 +6,17 @@ Module RWWords_HEM4100
     ''' Get_Monitor_string and Set_Config_string_Position.
     ''' </summary>
     Public Sub Get_Config_string()
-        Config_string.传感器1字符串 = string_Conversion_B(BigConfig_Sensor, 34)
-        Config_string.传感器2字符串 = string_Conversion_B(BigConfig_Sensor, 86)
-        Config_string.传感器3字符串 = string_Conversion_B(BigConfig_Sensor, 130)
-        Config_string.传感器4字符串 = string_Conversion_B(BigConfig_Sensor, 174)
-        Config_string.传感器5字符串 = string_Conversion_B(BigConfig_Sensor, 218)
-        Config_string.传感器6字符串 = string_Conversion_B(BigConfig_Sensor, 262)
-        Config_string.开关量输入口1显示字符串 = string_Conversion_B(BigConfig_Input, 5)
-        Config_string.开关量输入口2显示字符串 = string_Conversion_B(BigConfig_Input, 20)
-        Config_string.开关量输入口3显示字符串 = string_Conversion_B(BigConfig_Input, 35)
-        Config_string.开关量输入口4显示字符串 = string_Conversion_B(BigConfig_Input, 50)
-        Config_string.开关量输入口5显示字符串 = string_Conversion_B(BigConfig_Input, 65)
+        Config_string.传感器1字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器1字符串)
+        Config_string.传感器2字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器2字符串)
+        Config_string.传感器3字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器3字符串)
+        Config_string.传感器4字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器4字符串)
+        Config_string.传感器5字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器5字符串)
+        Config_string.传感器6字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器6字符串)
+        Config_string.开关量输入口1显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口1显示字符串)
+        Config_string.开关量输入口2显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口2显示字符串)
+        Config_string.开关量输入口3显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口3显示字符串)
+        Config_string.开关量输入口4显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口4显示字符串)
+        Config_string.开关量输入口5显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口5显示字符串)
 
         Config_string.维护1标签 = string_Conversion_B(BigConfig_Maintenance, 10)
         Config_string.维护2标签 = string_Conversion_B(BigConfig_Maintenance, 30)
@@ -26,17 +26,17 @@ Module RWWords_HEM4100
 
     End Sub
     Public Sub Get_Monitor_string()
-        Monitor_string.传感器1字符串 = string_Conversion_B(BigConfig_Sensor, 34)
-        Monitor_string.传感器2字符串 = string_Conversion_B(BigConfig_Sensor, 86)
-        Monitor_string.传感器3字符串 = string_Conversion_B(BigConfig_Sensor, 130)
-        Monitor_string.传感器4字符串 = string_Conversion_B(BigConfig_Sensor, 174)
-        Monitor_string.传感器5字符串 = string_Conversion_B(BigConfig_Sensor, 218)
-        Monitor_string.传感器6字符串 = string_Conversion_B(BigConfig_Sensor, 262)
-        Monitor_string.开关量输入口1显示字符串 = string_Conversion_B(BigConfig_Input, 5)
-        Monitor_string.开关量输入口2显示字符串 = string_Conversion_B(BigConfig_Input, 20)
-        Monitor_string.开关量输入口3显示字符串 = string_Conversion_B(BigConfig_Input, 35)
-        Monitor_string.开关量输入口4显示字符串 = string_Conversion_B(BigConfig_Input, 50)
-        Monitor_string.开关量输入口5显示字符串 = string_Conversion_B(BigConfig_Input, 65)
+        Monitor_string.传感器1字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器1字符串)
+        Monitor_string.传感器2字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器2字符串)
+        Monitor_string.传感器3字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器3字符串)
+        Monitor_string.传感器4字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器4字符串)
+        Monitor_string.传感器5字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器5字符串)
+        Monitor_string.传感器6字符串 = string_Conversion_B(BigConfig_Sensor, Config_Sensor.传感器6字符串)
+        Monitor_string.开关量输入口1显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口1显示字符串)
+        Monitor_string.开关量输入口2显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口2显示字符串)
+        Monitor_string.开关量输入口3显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口3显示字符串)
+        Monitor_string.开关量输入口4显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口4显示字符串)
+        Monitor_string.开关量输入口5显示字符串 = string_Conversion_B(BigConfig_Input, Config_Input.开关量输入口5显示字符串)
         Monitor_string.维护1标签 = string_Conversion_B(BigConfig_Maintenance, 10)
         Monitor_string.维护2标签 = string_Conversion_B(BigConfig_Maintenance, 30)
         Monitor_string.维护3标签 = string_Conversion_B(BigConfig_Maintenance, 50)
@@ -57,13 +57,13 @@ Module RWWords_HEM4100
             xx = RWcon.ConfigList(N + i).ModValue
             ' Register bytes are swapped so that the low byte becomes the first character byte.
             ' string_Conversion_A packs the first byte into the low byte to match this.
-            a = CInt(xx And &HFF) * 256 + (xx \ 256)
+            a = (xx And &HFF) * 256 + (xx \ 256)
             If Chr0 = 0 Then
                 ' A first byte of 250 or more marks a two-byte table index, because 64000 is
                 ' 250*256. For example, a register of &H05FA gives a = &HFA05 = 64005, which is
                 ' index 5, the sixth character of StrWord.
                 If a >= 64000 Then
-                    xx = CInt(a \ 256 - 250) * 256 + (a And &HFF)
+                    xx = (a \ 256 - 250) * 256 + (a And &HFF)
                     ' The index runs across StrWord, then OtherStrWord, then LabelStrWord. An
                     ' index past all three decodes as two spaces.
                     If xx >= Len(ZK.StrWord) + Len(ZK.OtherStrWord) + Len(ZK.LabelStrWord) Then
@@ -91,7 +91,7 @@ Module RWWords_HEM4100
             Else
                 ' This completes a character split across two registers. Here an index past all
                 ' three tables gives an empty Mid result instead of two spaces.
-                xx = CInt(Chr0 - 250) * 256 + CInt(a \ 256)
+                xx = (Chr0 - 250) * 256 + (a \ 256)
                 If xx >= Len(ZK.StrWord) + Len(ZK.OtherStrWord) Then
                     xx = xx - Len(ZK.StrWord) - Len(ZK.OtherStrWord)
                     stz = stz & Mid(ZK.LabelStrWord, xx + 1, 1)
@@ -121,27 +121,27 @@ Module RWWords_HEM4100
         ' restarts here so it lists only the characters added by this pass.
         ZK.ByteNum = ""
         WriteZiKu(Config_string.传感器1字符串, True)
-        string_Conversion_A(Config_string.传感器1字符串, BigConfig_Sensor, 34)
+        string_Conversion_A(Config_string.传感器1字符串, BigConfig_Sensor, Config_Sensor.传感器1字符串)
         WriteZiKu(Config_string.传感器2字符串, True)
-        string_Conversion_A(Config_string.传感器2字符串, BigConfig_Sensor, 86)
+        string_Conversion_A(Config_string.传感器2字符串, BigConfig_Sensor, Config_Sensor.传感器2字符串)
         WriteZiKu(Config_string.传感器3字符串, True)
-        string_Conversion_A(Config_string.传感器3字符串, BigConfig_Sensor, 130)
+        string_Conversion_A(Config_string.传感器3字符串, BigConfig_Sensor, Config_Sensor.传感器3字符串)
         WriteZiKu(Config_string.传感器4字符串, True)
-        string_Conversion_A(Config_string.传感器4字符串, BigConfig_Sensor, 174)
+        string_Conversion_A(Config_string.传感器4字符串, BigConfig_Sensor, Config_Sensor.传感器4字符串)
         WriteZiKu(Config_string.传感器5字符串, True)
-        string_Conversion_A(Config_string.传感器5字符串, BigConfig_Sensor, 218)
+        string_Conversion_A(Config_string.传感器5字符串, BigConfig_Sensor, Config_Sensor.传感器5字符串)
         WriteZiKu(Config_string.传感器6字符串, True)
-        string_Conversion_A(Config_string.传感器6字符串, BigConfig_Sensor, 262)
+        string_Conversion_A(Config_string.传感器6字符串, BigConfig_Sensor, Config_Sensor.传感器6字符串)
         WriteZiKu(Config_string.开关量输入口1显示字符串, True)
-        string_Conversion_A(Config_string.开关量输入口1显示字符串, BigConfig_Input, 5)
+        string_Conversion_A(Config_string.开关量输入口1显示字符串, BigConfig_Input, Config_Input.开关量输入口1显示字符串)
         WriteZiKu(Config_string.开关量输入口2显示字符串, True)
-        string_Conversion_A(Config_string.开关量输入口2显示字符串, BigConfig_Input, 20)
+        string_Conversion_A(Config_string.开关量输入口2显示字符串, BigConfig_Input, Config_Input.开关量输入口2显示字符串)
         WriteZiKu(Config_string.开关量输入口3显示字符串, True)
-        string_Conversion_A(Config_string.开关量输入口3显示字符串, BigConfig_Input, 35)
+        string_Conversion_A(Config_string.开关量输入口3显示字符串, BigConfig_Input, Config_Input.开关量输入口3显示字符串)
         WriteZiKu(Config_string.开关量输入口4显示字符串, True)
-        string_Conversion_A(Config_string.开关量输入口4显示字符串, BigConfig_Input, 50)
+        string_Conversion_A(Config_string.开关量输入口4显示字符串, BigConfig_Input, Config_Input.开关量输入口4显示字符串)
         WriteZiKu(Config_string.开关量输入口5显示字符串, True)
-        string_Conversion_A(Config_string.开关量输入口5显示字符串, BigConfig_Input, 65)
+        string_Conversion_A(Config_string.开关量输入口5显示字符串, BigConfig_Input, Config_Input.开关量输入口5显示字符串)
 
         WriteZiKu(Config_string.维护1标签, True)
         string_Conversion_A(Config_string.维护1标签, BigConfig_Maintenance, 10)
@@ -318,11 +318,11 @@ Module RWWords_HEM4100
         Dim n As UShort
         Dim i As Byte
         Dim ii As Byte
-        Dim flag As UShort
-        Dim Data1 As UShort
+        Dim SentLen As UShort
+        Dim TotalLen As UShort
 
-        flag = 0
-        Data1 = DataLeng
+        SentLen = 0
+        TotalLen = DataLeng
         ReadWriteZiKu = False
         ''串口通讯协议地址0-15，Modbus: 地址1-247，0是广播地址
         On Error GoTo TimeOutExit
@@ -372,27 +372,27 @@ LableA:
             ReDim value(7 + Num / 2 + 1)
             value(0) = Addr
             value(1) = FunNum
-            ' flag counts hex digits already sent, so flag/2 is this chunk's byte offset. Example
+            ' SentLen counts hex digits already sent, so SentLen/2 is this chunk's byte offset. Example
             ' on serial with DataLeng 250: four chunks of 52 digits go to +0, +26, +52 and +78
             ' bytes, then 42 digits go to +104.
-            value(2) = (StartAddr + flag / 2) >> 24
-            value(3) = ((StartAddr + flag / 2) >> 16) And &HFF
-            value(4) = ((StartAddr + flag / 2) >> 8) And &HFF
-            value(5) = (StartAddr + flag / 2) And &HFF
+            value(2) = (StartAddr + SentLen / 2) >> 24
+            value(3) = ((StartAddr + SentLen / 2) >> 16) And &HFF
+            value(4) = ((StartAddr + SentLen / 2) >> 8) And &HFF
+            value(5) = (StartAddr + SentLen / 2) And &HFF
             value(6) = Num / 2
-            If ZK.WritingZK And Data1 >= MaxLen Then   '不足一帧时不算进度（否则除以 0）
+            If ZK.WritingZK And TotalLen >= MaxLen Then   '不足一帧时不算进度（否则除以 0）
                 If ZK.WritingLang Then
-                    ProgressBar.Value = 15 + (((Data1 \ MaxLen) - (DataLeng \ MaxLen)) * 30) / (Data1 \ MaxLen)
+                    ProgressBar.Value = 15 + (((TotalLen \ MaxLen) - (DataLeng \ MaxLen)) * 30) / (TotalLen \ MaxLen)
                 Else
-                    ProgressBar.Value = 30 + (((Data1 \ MaxLen) - (DataLeng \ MaxLen)) * 40) / (Data1 \ MaxLen)
+                    ProgressBar.Value = 30 + (((TotalLen \ MaxLen) - (DataLeng \ MaxLen)) * 40) / (TotalLen \ MaxLen)
                 End If
             End If
 
             If Num = 0 Then
-                value(7) = CByte("&h" & ByteNum.Substring(flag * 2, 2))
+                value(7) = CByte("&h" & ByteNum.Substring(SentLen * 2, 2))
             ElseIf Num / 2 >= 1 Then
                 For n = 0 To Num / 2 - 1
-                    value(7 + n) = CByte("&h" & ByteNum.Substring((n * 2) + flag, 2))
+                    value(7 + n) = CByte("&h" & ByteNum.Substring((n * 2) + SentLen, 2))
                 Next n
             End If
             'crc
@@ -441,7 +441,7 @@ LableA:
             COM.DiscardInBuffer()
         End If
         If DataLeng > MaxLen Then
-            flag = flag + MaxLen
+            SentLen = SentLen + MaxLen
             DataLeng = DataLeng - MaxLen
             GoTo LableA
         End If
@@ -631,7 +631,7 @@ TimeOutExit:
         Dim St As System.Text.StringBuilder
         Dim sboutdata() As String = New String(47) {}
         Dim strBuffer() As String = New String(47) {}
-        Dim num23 As Integer = 0
+        Dim ByteIndex As Integer = 0
         Dim QuCode As Byte
         Dim MA As Byte
         Dim k, W As UInteger
@@ -661,11 +661,11 @@ TimeOutExit:
             Return "000000000000000000000000000000000000000000000000"
         End If
         ReDim b(23)
-        num23 = 0
+        ByteIndex = 0
         Do
-            BytZK(num23) = a(W + num23)
-            num23 = num23 + 1
-        Loop Until num23 > 23
+            BytZK(ByteIndex) = a(W + ByteIndex)
+            ByteIndex = ByteIndex + 1
+        Loop Until ByteIndex > 23
         ' Each pair of source bytes holds 12 bits: all of the even byte and the top four bits of
         ' the odd byte. Output bytes 0 to 11 each take one of those bit positions from pairs 5
         ' down to 0, shifted into bits 7..2.

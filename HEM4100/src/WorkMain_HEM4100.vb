@@ -545,7 +545,7 @@ Module WorkMain_HEM4100
                             ' throws.
                             For kp = 0 To JZDataBuf.Length - 1
                                 If JZDataBuf(kp) <> 65535 Then
-                                    If Not ReadWriteData(ModAddr, 6, CUShort((ComCmd.WriteJZData And &HFFFF&) + kp), CUShort(JZDataBuf(kp)), 0) Then
+                                    If Not ReadWriteData(ModAddr, 6, CUShort((ComCmd.WriteJZData And &HFFFF&) + kp), JZDataBuf(kp), 0) Then
                                         WorkNum = 0
                                         ComCmd.WriteJZData = 0
                                         Exit Sub
