@@ -182,13 +182,13 @@ Public Class Frm_Engine
         End If
     End Sub
 
-    Private Sub EditConfig_4_myTrackBar1_ValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_4.CValueChange
+    Private Sub EditConfig_4_CValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_4.CValueChange
         ' Shows the percentage plus the equivalent speed: rated 1500 at 50% gives "50%(750r/min)".
         ' CLng rounds halves to even.
         EditConfig_4.CView = EditConfig_4.CValue.ToString & "%(" & CLng(EditConfig_1.CValue * EditConfig_4.CValue / 100).ToString & "r/min)"
     End Sub
 
-    Private Sub EditConfig_1_myTrackBar1_ValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_1.CValueChange
+    Private Sub EditConfig_1_CValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_1.CValueChange
         ' Both displays derive from the rated speed, so both are rebuilt when it changes.
         EditConfig_4.CView = EditConfig_4.CValue.ToString & "%(" & CLng(EditConfig_1.CValue * EditConfig_4.CValue / 100).ToString & "r/min)"
         EditConfig_6.CView = EditConfig_6.CValue.ToString & "%(" & CLng(EditConfig_1.CValue * EditConfig_6.CValue / 100).ToString & "r/min)"

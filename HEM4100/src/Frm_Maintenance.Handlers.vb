@@ -193,7 +193,7 @@ Partial Public Class Frm_Maintenance
         ' Text equal to entry 72 of the C, TW or E text table is stored as empty, whichever
         ' language is active. Other text loses its leading spaces, both in the box and in the
         ' stored value, and trailing spaces are kept.
-        If Not (UserText.Text = info_Text_C(72) Or UserText.Text = info_Text_TW(72) Or UserText.Text = info_Text_E(72)) Then
+        If Not (UserText.Text = info_Text_C(info_Text.输入维护标签) Or UserText.Text = info_Text_TW(info_Text.输入维护标签) Or UserText.Text = info_Text_E(info_Text.输入维护标签)) Then
             str = LTrim(UserText.Text)
             ' Assigning the trimmed text back raises TextChanged on the box.
             UserText.Text = str
@@ -217,7 +217,7 @@ Partial Public Class Frm_Maintenance
     End Sub
 
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime1.ValueChanged
+    Private Sub nudTime1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTime1.ValueChanged
         NumDValueChanged(cboClockType1, nudTime1.Value, lblWH_Time1)
     End Sub
 

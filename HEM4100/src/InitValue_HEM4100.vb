@@ -26,10 +26,10 @@ Public Module InitValue_HEM4100
         SetInit(BigConfig_AdjSpeed, 12, 10)
         SetInit(BigConfig_Sensor, 1, 1)
         SetInit(BigConfig_Sensor, Config_Sensor.燃油压力单位, 1)
-        For Each N In New Integer() {34, 86, 130, 174, 218, 262}
+        For Each N In New Integer() {Config_Sensor.传感器1字符串, Config_Sensor.传感器2字符串, Config_Sensor.传感器3字符串, Config_Sensor.传感器4字符串, Config_Sensor.传感器5字符串, Config_Sensor.传感器6字符串}
             SetLabel(BigConfig_Sensor, N)
         Next
-        For Each N In New Integer() {5, 20, 35, 50, 65}
+        For Each N In New Integer() {Config_Input.开关量输入口1显示字符串, Config_Input.开关量输入口2显示字符串, Config_Input.开关量输入口3显示字符串, Config_Input.开关量输入口4显示字符串, Config_Input.开关量输入口5显示字符串}
             SetLabel(BigConfig_Input, N)
         Next
         For b As Integer = 0 To 80 Step 20
