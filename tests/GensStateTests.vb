@@ -74,9 +74,9 @@ Public Class GensStateTests
         Open()
         RealTimeData(2) = 1500 : RealTimeData(4) = 2305 : RealTimeData(3) = 32767
         RealTimeData(10) = 65531 : RealTimeData(12) = 350
-        BigConfig_Sensor.ConfigList(120).ModValue = 1 : BigConfig_Sensor.ConfigList(122).ModValue = 1 : RealTimeData(14) = 100   '温度 °F
-        BigConfig_Sensor.ConfigList(164).ModValue = 2 : BigConfig_Sensor.ConfigList(166).ModValue = 1 : RealTimeData(16) = 250   '压力 bar
-        BigConfig_Sensor.ConfigList(252).ModValue = 3 : RealTimeData(20) = 32766                                                  '液位
+        BigConfig_Sensor.ConfigList(Config_Sensor.传感器3类型).ModValue = 1 : BigConfig_Sensor.ConfigList(Config_Sensor.传感器3显示单位).ModValue = 1 : RealTimeData(JianKong.传感器3数值) = 100   '温度 °F
+        BigConfig_Sensor.ConfigList(Config_Sensor.传感器4类型).ModValue = 2 : BigConfig_Sensor.ConfigList(Config_Sensor.传感器4显示单位).ModValue = 1 : RealTimeData(JianKong.传感器4数值) = 250   '压力 bar
+        BigConfig_Sensor.ConfigList(Config_Sensor.传感器6类型).ModValue = 3 : RealTimeData(JianKong.传感器6数值) = 32766                                                  '液位
         RealTimeData(31) = 32766 : RealTimeData(32) = 90 : RealTimeData(37) = 125 : RealTimeData(39) = 1 : RealTimeData(38) = 5
         RealTimeData(80) = 1234 : RealTimeData(81) = 5 : RealTimeData(82) = 7 : RealTimeData(56) = 12 : RealTimeData(7) = 30
         RealTimeData(73) = 24 : RealTimeData(74) = 3 : RealTimeData(75) = 9 : RealTimeData(77) = 8 : RealTimeData(78) = 5
@@ -141,7 +141,7 @@ Public Class GensStateTests
             Open(L)
             BigConfig_Input.ConfigList(Config_Input.开关量输入口1设置).ModValue = 2       '远程起动
             SetLabel(BigConfig_Input, Config_Input.开关量输入口2显示字符串, "Pump On")
-            BigConfig_Output.ConfigList(0).ModValue = ParaSet_HEM4100.OutputRemoteControl
+            BigConfig_Output.ConfigList(Config_Output.开关量输出口1设置).ModValue = ParaSet_HEM4100.OutputRemoteControl
             BitData(35) = &H15                  '急停、输入口 2、4
             BitData(37) = &H41                  '输出口 1、远程起动
             BitData(0) = &H300                  '停止灯、自动灯
@@ -175,7 +175,7 @@ Public Class GensStateTests
     Public Sub LinkDown_ShowsInitViewAndDisablesGroups_RecoversWhenLinkReturns()
         Open()
         RealTimeData(2) = 1500 : BitData(0) = &H100 : BitData(1) = 1 : BitData(37) = 1
-        BigConfig_Output.ConfigList(0).ModValue = ParaSet_HEM4100.OutputRemoteControl
+        BigConfig_Output.ConfigList(Config_Output.开关量输出口1设置).ModValue = ParaSet_HEM4100.OutputRemoteControl
         Tick()
         Assert.Equal("紧急停机", Items("ListBox1"))
         For Each Flag In {"Com_Err", "ComData_Err"}
@@ -210,7 +210,7 @@ Public Class GensStateTests
             Dim Btn1 = Find(Of Button)(fr, "Btn_11"), Btn2 = Find(Of Button)(fr, "Btn_21")
             Tick()
             Assert.True(Common.ComCmd.ReadMonitorData)
-            Assert.True(CycleUntil(Function() BigConfig_Output.ConfigList(5).ModValue = 1))
+            Assert.True(CycleUntil(Function() BigConfig_Output.ConfigList(Config_Output.开关量输出口6设置).ModValue = ParaSet_HEM4100.OutputRemoteControl))
             Tick()
             Assert.True(Btn1.Enabled)
             Assert.False(Btn2.Enabled)
