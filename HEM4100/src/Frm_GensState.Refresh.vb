@@ -318,7 +318,7 @@ Partial Public Class Frm_GensState
                 End If
                 LblC_112.Visible = False
                 LblV_112.Visible = False
-            ElseIf BitDataN(BitData(43), [Mod_Enum_HEM4100].JianKong44.怠速运行click) Then
+            ElseIf BitDataN(BitData(43), [Mod_Enum_HEM4100].JianKong44.怠速运行) Then
                 If Language = _Language.简体中文 Then
                     LblV_111.Text = "怠速运行"
                 ElseIf Language = _Language.繁体中文 Then

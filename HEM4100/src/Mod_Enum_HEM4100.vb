@@ -99,7 +99,7 @@ Public Module Mod_Enum_HEM4100
     Public Enum JianKong44
         降速 = 0
         升速 = 1
-        怠速运行click = 2
+        怠速运行 = 2
         报警停机后将禁止开机 = 3
         仪表盘运行 = 4
         怠速模式 = 5

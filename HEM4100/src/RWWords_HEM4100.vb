@@ -460,8 +460,8 @@ TimeOutExit:
     ''' </summary>
     Public Sub ClrFlashZK()
         If ZK.WriteChinese Then
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E000), 0) Then WorkNum = 0 : Exit Sub '清理掉之前数据
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E000), 1) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H803E000, 0) Then WorkNum = 0 : Exit Sub '清理掉之前数据
+            If Not ReadWriteZiKu(0, 9, &H803E000, 1) Then WorkNum = 0 : Exit Sub
             ProgressBar.Value = 5
             If ZK.WritingLang Then
                 ProgressBar.Value = 10
@@ -469,8 +469,8 @@ TimeOutExit:
                 ProgressBar.Value = 15
             End If
         ElseIf ZK.WriteOther Then
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E800), 0) Then WorkNum = 0 : Exit Sub
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E800), 1) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H803E800, 0) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H803E800, 1) Then WorkNum = 0 : Exit Sub
         End If
     End Sub
     Public Sub WriteFlashZK()
@@ -496,7 +496,7 @@ TimeOutExit:
             End If
             ' WritingZK enables chunk progress inside ReadWriteZiKu and is cleared on both exits.
             ZK.WritingZK = True
-            If Not ReadWriteZiKu(0, 10, System.Convert.ToInt64(&H803E000), Len(ZK.ByteNum), ZK.ByteNum) Then '区码
+            If Not ReadWriteZiKu(0, 10, &H803E000, Len(ZK.ByteNum), ZK.ByteNum) Then '区码
                 MsgBox(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.写入数据失败), MsgBoxStyle.OkOnly)
                 ZK.WriteChineseFail = True
                 ZK.WritingZK = False
@@ -504,7 +504,7 @@ TimeOutExit:
                 Exit Sub
             End If
             ZK.WritingZK = False
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E000), 2) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H803E000, 2) Then WorkNum = 0 : Exit Sub
             If ZK.WritingLang Then
                 ProgressBar.Value = 42
             Else
@@ -512,10 +512,10 @@ TimeOutExit:
             End If
         ElseIf ZK.WriteOther Then
             ' ByteNum is sent unchanged here, so it must already hold hex pairs.
-            If Not ReadWriteZiKu(0, 10, System.Convert.ToInt64(&H803E800), Len(ZK.ByteNum), ZK.ByteNum) Then '区码
+            If Not ReadWriteZiKu(0, 10, &H803E800, Len(ZK.ByteNum), ZK.ByteNum) Then '区码
                 MsgBox(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.写入数据失败), MsgBoxStyle.OkOnly) : WorkNum = 0 : Exit Sub
             End If
-            If Not ReadWriteZiKu(0, 9, System.Convert.ToInt64(&H803E800), 2) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H803E800, 2) Then WorkNum = 0 : Exit Sub
         End If
         ZK.ByteNum = ""
     End Sub
@@ -592,8 +592,8 @@ TimeOutExit:
                 If Not ReadWriteZiKu(0, 9, &H8038000 + (i * 2048), 1) Then WorkNum = 0 : Exit Sub
                 ProgressBar.Value = 50 + (i * 5 / Num)
             Next i
-            If Not ReadWriteZiKu(0, 9, &H8038000 + ((Num - 0) * 2048), 0) Then WorkNum = 0 : Exit Sub
-            If Not ReadWriteZiKu(0, 9, &H8038000 + ((Num - 0) * 2048), 1) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H8038000 + (Num * 2048), 0) Then WorkNum = 0 : Exit Sub
+            If Not ReadWriteZiKu(0, 9, &H8038000 + (Num * 2048), 1) Then WorkNum = 0 : Exit Sub
         End If
         ' All pages are cleared before any page is written.
         If Len(ZK.ByteNum) / 2 Mod 2048 = 0 Then
@@ -610,7 +610,7 @@ TimeOutExit:
                 End If
                 ProgressBar.Value = 57 + (i * 40 / Num)
             Next i
-            If Not ReadWriteZiKu(0, 10, &H8038000 + ((Num - 0) * 2048), Len(ZK.ByteNum) Mod 4096, ZK.ByteNum.Substring((Num - 0) * 4096, (Len(ZK.ByteNum) - (Num - 0) * 4096))) Then
+            If Not ReadWriteZiKu(0, 10, &H8038000 + (Num * 2048), Len(ZK.ByteNum) Mod 4096, ZK.ByteNum.Substring(Num * 4096, (Len(ZK.ByteNum) - Num * 4096))) Then
                 MsgBox(Common_HEM4100.Info(ParaSet_HEM4100.info_Text.写入数据失败), MsgBoxStyle.OkOnly) : WorkNum = 0 : Exit Sub
             End If
         End If
